@@ -1,0 +1,55 @@
+Partial Class FrmMakerSetup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TxtAwAdjust_QuickMode_Adj6 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Adj5 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Adj4 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Adj3 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Adj2 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Adj1 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Aw6 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Aw5 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Aw4 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Aw3 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Aw2 As TextBox
+    Friend WithEvents TxtAwAdjust_QuickMode_Aw1 As TextBox
+    Friend WithEvents LblAwAdjust_QuickMode_Point6 As Label
+    Friend WithEvents LblAwAdjust_QuickMode_Point5 As Label
+    Friend WithEvents LblAwAdjust_QuickMode_Point4 As Label
+    Friend WithEvents LblAwAdjust_QuickMode_Point3 As Label
+    Friend WithEvents LblAwAdjust_QuickMode_Point2 As Label
+    Friend WithEvents LblAwAdjust_QuickMode_Point1 As Label
+    Friend WithEvents LblCellTempMonitorTitle As Label
+    Friend WithEvents BtnBack As Button
+    Friend WithEvents GrpCellManage As GroupBox
+    Friend WithEvents GrpCellCoefsStability As GroupBox
+    Friend WithEvents LblStabilityCoefs_b5 As Label
+    Friend WithEvents LblStabilityCoefs_b4 As Label
+    Friend WithEvents LblStabilityCoefs_b3 As Label
+    Friend WithEvents LblStabilityCoefs_b2 As Label
+    Friend WithEvents LblStabilityCoefs_b1 As Label
+    Friend WithEvents LblStabilityCoefs_a5 As Label
+    Friend WithEvents LblStabilityCoefs_a4 As Label
+    Friend WithEvents LblStabilityCoefs_a3 As Label
+    Friend WithEvents LblStabilityCoefs_a2 As Label
+    Friend WithEvents LblStabilityCoefs_a1 As Label
+    Friend WithEvents LblStabilityAw5 As Label
+    Friend WithEvents LblStabilityAw4 As Label
+    Friend WithEvents LblStabilityAw3 As Label
+    Friend WithEvents LblStabilityAw2 As Label
+    Friend WithEvents LblStabilityAw1 As Label
+    Friend WithEvents LblStabilityNoTitle As Label
+    Friend WithEvents LblStabilityCoefs_aTitle As Label
+    Friend WithEvents LblStabilityAwTitle As Label
+    Friend WithEvents LblStabilityNo1 As Label
+    Friend WithEvents LblStabilityNo2 As Label
+    Friend WithEvents LblStabilityCoefs_bTitle As Label
+    Friend WithEvents LblStabilityNo3 As Label
+    Friend WithEvents LblStabilityNo4 As Label
+    Friend WithEvents LblStabilityNo5 As Label
+    Friend WithEvents GrpCellCoefsQuick As GroupBox
+    Friend WithEvents LblQuickCoefs_b5 As Label
+    Friend WithEvents LblQuickCoefs_b4 As Label
+    Friend WithEvents LblQuickCoefs_b3 As Label
+    Friend WithEvents LblQuickCoefs_b2 As Label
+End Class

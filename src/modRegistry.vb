@@ -1,0 +1,494 @@
+Option Strict On
+Option Explicit On
+
+Imports VB = Microsoft.VisualBasic
+
+
+Module modRegistry
+    ''' <summary>
+    ''' Runs at startup. It brings the stored settings up to the current layout first and then loads
+    ''' every group into the shared setting variables.
+    ''' </summary>
+    Public Sub Load_Registry()
+        Dim RegVersion As String
+
+        '最初の版か、レジストリ初期化版でなければ、初期化する
+        RegVersion = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "Version", "") 'Registry Version
+        ' Any stored version other than "0.01" triggers a rebuild. An empty string means nothing
+        ' has been stored yet, and any other value is treated as an older layout.
+        If RegVersion <> "0.01" Then
+            If RegVersion = "" Then
+                DispMessage_Registry_NewMake()
+                Init_Registry()
+                DispMessage_Registry_NewMake_Finish()
+
+            Else
+                DispMessage_Registry_Update()
+                Init_Registry()
+                DispMessage_Registry_Update_Finish()
+            End If
+
+        End If
+
+        Reg_Load_SystemPassword()
+
+        Reg_Load_OperatorInfo()
+
+        Reg_Load_DataSaveFolder()
+
+        Reg_Load_Setup()
+
+        Reg_Load_StdAw()
+
+        Reg_Load_SampleTime()
+
+        Reg_Load_MakerSetup()
+
+        Reg_Load_Language()
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the version first, then runs each group's init. Each init loads the group with its
+    ''' defaults and saves it back, so values already in the registry survive and missing keys are
+    ''' filled in.
+    ''' </summary>
+    Public Sub Init_Registry()
+
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "Version", "0.01")
+
+        Reg_Init_OperatorInfo()
+
+        Reg_Init_SaveFolder()
+
+        Reg_Init_Setup()
+
+        Reg_Init_StdAw()
+
+        Reg_Init_SampleTime()
+
+        Reg_Init_SerialNo()
+
+        Reg_Init_MakerSetup()
+
+        Reg_Init_Language()
+
+    End Sub
+
+
+    Public Sub Reg_Load_SystemPassword()
+
+        SystemPassword = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "Pwd", "")
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Load-then-save writes back the stored list unchanged and turns the operator keys into a
+    ''' clean 1-based sequence.
+    ''' </summary>
+    Public Sub Reg_Init_OperatorInfo()
+
+        Reg_Load_OperatorInfo()
+        Reg_Save_OperatorInfo()
+
+    End Sub
+
+    Public Sub Reg_Load_OperatorInfo()
+        Dim i As Short
+        Dim strName As String
+        Dim strIndex As String
+
+        With OperatorInfo
+
+            ' A stored count that is not a number makes CShort throw. Operator keys above this
+            ' count are never read.
+            .OperatorRegCount = CShort(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "OperatorRegCount", "0"))
+            .OperatorNames = New Collection
+            For i = 1 To .OperatorRegCount
+                strName = "Operator" & i.ToString
+                strIndex = GetSetting("VELVADOR-TORRAREL", "SYSTEM", strName, "")
+                ' Loading stops at the first gap, so entries after a missing one are lost until
+                ' they are saved again.
+                If strIndex = "" Then Exit For
+                ' An entry that fails IsAscNum is skipped but the loop goes on, so the collection
+                ' can end up shorter than OperatorRegCount.
+                If IsAscNum(strIndex) Then .OperatorNames.Add(strIndex)
+            Next i
+            .LastOperator = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "LastOperator", "")
+            ' A last operator that fails IsAscNum is cleared rather than kept.
+            If Not IsAscNum(.LastOperator) Then .LastOperator = ""
+
+        End With
+
+    End Sub
+
+    ''' <summary>
+    ''' Keys Operator1 through OperatorN are written from the collection in order. Keys above N from
+    ''' an earlier, longer list stay in the registry but are ignored because the count is written as
+    ''' N.
+    ''' </summary>
+    Public Sub Reg_Save_OperatorInfo()
+        Dim i As Short
+        Dim strName As String
+
+        With OperatorInfo
+            ' The count comes from the collection, not from the loaded value, so skipped or
+            ' missing entries are dropped here.
+            .OperatorRegCount = CShort(.OperatorNames.Count)
+            ' Collection items are 1-based, which matches the key numbering.
+            For i = 1 To CShort(.OperatorNames.Count)
+                strName = "Operator" & i.ToString
+                SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strName, CStr(.OperatorNames.Item(i)))
+            Next i
+            SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
+            SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "LastOperator", .LastOperator.ToString)
+        End With
+
+    End Sub
+
+    Public Sub Reg_Init_SaveFolder()
+        Reg_Load_DataSaveFolder()
+        Reg_Save_DataSaveFolder()
+    End Sub
+
+    Public Sub Reg_Load_DataSaveFolder()
+        ' This reads only the path. Nothing here checks or creates the folder.
+        DataSaveFolder = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "DataSaveFolder", "C:\VELVADOR-TORRAREL\Data")
+    End Sub
+
+    Public Sub Reg_Save_DataSaveFolder()
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "DataSaveFolder", DataSaveFolder)
+    End Sub
+
+    Public Sub Reg_Init_Setup()
+        Reg_Load_Setup()
+        Reg_Save_Setup()
+    End Sub
+
+    Public Sub Reg_Load_Setup()
+        SetData.MeasureMode = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "MeasureMode", "1"))
+        SetData.JudgeTime = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeTime", "4"))
+        ' Values are written with ToString and read back with CSng. Both use the current culture,
+        ' so a decimal value like 0.001 round-trips only while the decimal separator stays the
+        ' same.
+        SetData.JudgeRange = CSng(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeRange", "0.001"))
+        SetData.LogInterval = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "LogInterval", "60"))
+        SetData.ResponseTimeCal_MeasureTime = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_MeasureTime", "5"))
+        ' Windows registry value names are case-insensitive, so this key and the one written by
+        ' Reg_Save_Setup are the same entry.
+        SetData.ResponseTimeCal_LogInterval = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_LogINterval", "0"))
+    End Sub
+
+    Public Sub Reg_Save_Setup()
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "MeasureMode", SetData.MeasureMode.ToString)
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeTime", SetData.JudgeTime.ToString)
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeRange", SetData.JudgeRange.ToString)
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "LogInterval", SetData.LogInterval.ToString)
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_MeasureTime", SetData.ResponseTimeCal_MeasureTime.ToString)
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_LogInterval", SetData.ResponseTimeCal_LogInterval.ToString)
+
+    End Sub
+
+    Public Sub Reg_Init_AwLineType()
+
+        Reg_Load_Aw_LineType()
+        Reg_Save_Aw_LineType()
+
+    End Sub
+
+    Public Sub Reg_Load_Aw_LineType()
+        Dim strTmp As String
+
+        strTmp = "Aw_LineType"
+        SetData.Aw_LineType = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "0"))
+
+    End Sub
+
+    Public Sub Reg_Save_Aw_LineType()
+        Dim strTmp As String
+
+        strTmp = "Aw_LineType"
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.Aw_LineType.ToString)
+
+    End Sub
+
+    Public Sub Reg_Init_StdAw()
+
+        Reg_Load_StdAw()
+        Reg_Save_StdAw()
+
+    End Sub
+
+    Public Sub Reg_Load_StdAw()
+        Dim strTmp As String
+        Dim i As Short
+
+        For i = 1 To 3
+            strTmp = "StdAw" & i.ToString
+            ' The default is the value already in SetData.StdAw, so whatever StdAw holds before
+            ' this call is kept when the key is missing. Indices run from 1 to 3.
+            SetData.StdAw(i) = CSng(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.StdAw(i).ToString))
+        Next i
+
+    End Sub
+
+    Public Sub Reg_Save_StdAw()
+        Dim strTmp As String
+        Dim i As Short
+
+        For i = 1 To 3
+            strTmp = "StdAw" & i.ToString
+            SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, CStr(SetData.StdAw(i).ToString))
+        Next i
+
+    End Sub
+
+    Public Sub Reg_Init_CalMode()
+
+        Reg_Load_CalMode()
+        Reg_Save_CalMode()
+
+    End Sub
+
+    Public Sub Reg_Load_CalMode()
+        Dim strTmp As String
+
+        strTmp = "CalMode"
+        SetData.CalMode = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "1"))
+        strTmp = "StabilityModeCondition"
+        SetData.StabilityModeCondition = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "0"))
+
+    End Sub
+
+    Public Sub Reg_Save_CalMode()
+        Dim strTmp As String
+
+        strTmp = "CalMode"
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.CalMode.ToString)
+        strTmp = "StabilityModeCondition"
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.StabilityModeCondition.ToString)
+
+    End Sub
+
+    Public Sub Reg_Init_SampleTime()
+
+        Reg_Load_SampleTime()
+        Reg_Save_SampleTime()
+
+    End Sub
+
+    Public Sub Reg_Load_SampleTime()
+        Dim strTmp As String
+
+        strTmp = "SampleTime"
+        SetData.SampleTime = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "30"))
+
+    End Sub
+
+    Public Sub Reg_Save_SampleTime()
+        Dim strTmp As String
+
+        strTmp = "SampleTime"
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.SampleTime.ToString)
+
+    End Sub
+
+    Public Sub Reg_Init_SerialNo()
+
+        Reg_Load_SerialNo()
+        Reg_Save_SerialNo()
+
+    End Sub
+
+    Public Sub Reg_Load_SerialNo()
+        Dim strTmp As String
+
+        strTmp = "SerialNo"
+        ' A stored value that is not a whole number makes CLng throw.
+        SetData.SerialNo = CLng(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "0"))
+
+    End Sub
+
+    Public Sub Reg_Save_SerialNo()
+        Dim strTmp As String
+
+        strTmp = "SerialNo"
+        ' Zero-padded to six digits, so 42 is stored as "000042" and reads back as 42. Values
+        ' above 999999 keep all their digits.
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.SerialNo.ToString("000000"))
+
+    End Sub
+
+    Public Sub Reg_Init_MakerSetup()
+        Reg_Load_MakerSetup()
+        Reg_Save_MakerSetup()
+    End Sub
+
+    Public Sub Reg_Load_MakerSetup()
+        Reg_Load_MakerSetup_CalCoefsAlarm()
+        Reg_Load_MakerSetup_CellTempMonitor()
+        Reg_Load_MakerSetup_AwDispDigit()
+        Reg_Load_MakerSetup_AwAdjust_QuickMode()
+        Reg_Load_MakerSetup_AwAdjust_StabilityMode()
+    End Sub
+
+    ''' <summary>
+    ''' Maker settings live in their own "MakerSetup" section, not in "SYSTEM".
+    ''' </summary>
+    Public Sub Reg_Load_MakerSetup_CalCoefsAlarm()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        MakerSetData.CalCoefsAlarm_Min = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Min", "0.500"))
+        MakerSetData.CalCoefsAlarm_Max = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Max", "2.000"))
+    End Sub
+
+    Public Sub Reg_Load_MakerSetup_CellTempMonitor()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        MakerSetData.CellTempMonitorRange = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "CellTempMonitorRange", "1.0"))
+    End Sub
+
+    Public Sub Reg_Load_MakerSetup_AwDispDigit()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        MakerSetData.AwDispDigit = CInt(GetSetting("VELVADOR-TORRAREL", strTmp, "AwDispDigit", "1"))
+    End Sub
+
+    Public Sub Reg_Load_MakerSetup_AwAdjust_QuickMode()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        MakerSetData.AwAdjust_QuickMode_LineType = CInt(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_LineType", "0"))
+        ' Indices 0 to 5 are written directly, so the array must have at least six elements before
+        ' this runs.
+        MakerSetData.AwAdjust_QuickMode_Aw(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_0", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_1", "1.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_2", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_3", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_4", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_5", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_0", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_1", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_2", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_3", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_4", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_5", "0.0"))
+    End Sub
+
+    Public Sub Reg_Load_MakerSetup_AwAdjust_StabilityMode()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        MakerSetData.AwAdjust_StabilityMode_LineType = CInt(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_LineType", "0"))
+        ' Uses the same index range and defaults as the quick mode set but with separate keys, so
+        ' the two sets are stored independently.
+        MakerSetData.AwAdjust_StabilityMode_Aw(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_0", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_1", "1.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_2", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_3", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_4", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_5", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_0", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_1", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_2", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_3", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_4", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_5", "0.0"))
+    End Sub
+
+    Public Sub Reg_Save_MakerSetup()
+        Reg_Save_MakerSetup_CalCoefsAlarm()
+        Reg_Save_MakerSetup_CellTempMonitor()
+        Reg_Save_MakerSetup_AwDispDigit()
+        Reg_Save_MakerSetup_AwAdjust_QuickMode()
+        Reg_Save_MakerSetup_AwAdjust_StabilityMode()
+    End Sub
+
+    Public Sub Reg_Save_MakerSetup_CalCoefsAlarm()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Min", MakerSetData.CalCoefsAlarm_Min.ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Max", MakerSetData.CalCoefsAlarm_Max.ToString)
+    End Sub
+
+    Public Sub Reg_Save_MakerSetup_CellTempMonitor()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "CellTempMonitorRange", MakerSetData.CellTempMonitorRange.ToString)
+    End Sub
+
+    Public Sub Reg_Save_MakerSetup_AwDispDigit()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "AwDispDigit", MakerSetData.AwDispDigit.ToString)
+    End Sub
+
+    Public Sub Reg_Save_MakerSetup_AwAdjust_QuickMode()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_LineType", MakerSetData.AwAdjust_QuickMode_LineType.ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_0", MakerSetData.AwAdjust_QuickMode_Aw(0).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_1", MakerSetData.AwAdjust_QuickMode_Aw(1).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_2", MakerSetData.AwAdjust_QuickMode_Aw(2).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_3", MakerSetData.AwAdjust_QuickMode_Aw(3).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_4", MakerSetData.AwAdjust_QuickMode_Aw(4).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_5", MakerSetData.AwAdjust_QuickMode_Aw(5).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_0", MakerSetData.AwAdjust_QuickMode_Adjust(0).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_1", MakerSetData.AwAdjust_QuickMode_Adjust(1).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_2", MakerSetData.AwAdjust_QuickMode_Adjust(2).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_3", MakerSetData.AwAdjust_QuickMode_Adjust(3).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_4", MakerSetData.AwAdjust_QuickMode_Adjust(4).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_5", MakerSetData.AwAdjust_QuickMode_Adjust(5).ToString)
+    End Sub
+
+    Public Sub Reg_Save_MakerSetup_AwAdjust_StabilityMode()
+        Dim strTmp As String
+
+        strTmp = "MakerSetup"
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_LineType", MakerSetData.AwAdjust_StabilityMode_LineType.ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_0", MakerSetData.AwAdjust_StabilityMode_Aw(0).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_1", MakerSetData.AwAdjust_StabilityMode_Aw(1).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_2", MakerSetData.AwAdjust_StabilityMode_Aw(2).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_3", MakerSetData.AwAdjust_StabilityMode_Aw(3).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_4", MakerSetData.AwAdjust_StabilityMode_Aw(4).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_5", MakerSetData.AwAdjust_StabilityMode_Aw(5).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_0", MakerSetData.AwAdjust_StabilityMode_Adjust(0).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_1", MakerSetData.AwAdjust_StabilityMode_Adjust(1).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_2", MakerSetData.AwAdjust_StabilityMode_Adjust(2).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_3", MakerSetData.AwAdjust_StabilityMode_Adjust(3).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_4", MakerSetData.AwAdjust_StabilityMode_Adjust(4).ToString)
+        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_5", MakerSetData.AwAdjust_StabilityMode_Adjust(5).ToString)
+    End Sub
+
+    Public Sub Reg_Init_Language()
+        Reg_Load_Language()
+        Reg_Save_Language()
+    End Sub
+
+    Public Sub Reg_Load_Language()
+        Dim strTmp As String
+
+        strTmp = "Language"
+        ' The default is a culture name string, and this stores the text as is without checking
+        ' it.
+        SetData.Language = GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "en-US")
+
+    End Sub
+
+    Public Sub Reg_Save_Language()
+        Dim strTmp As String
+
+        strTmp = "Language"
+        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.Language)
+
+    End Sub
+
+End Module
