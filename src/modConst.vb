@@ -186,6 +186,9 @@ Module modConst
     Public Const EOT As Short = 4
     Public Const ACK As Short = 6
     Public Const NAK As Short = 21
+    Public Const CHR_STX As String = ChrW(STX)
+    Public Const CHR_ETX As String = ChrW(ETX)
+    Public Const CHR_EOT As String = ChrW(EOT)
 
     'リトライ回数
     Public Const RETRY_MAX As Short = 3
@@ -213,6 +216,23 @@ Module modConst
         COMM_RES_TIMEOUT = -&H2                 'タイムアウトエラー
         COMM_RES_ERASE_NG = -&H3                '消去不震エラー
         COMM_RES_IO_ERROR = -&H4                '通信エラー
+    End Enum
+
+    'センサセルタイプ(CELL_TYPE()の添字)
+    Public Enum EnumCELL_TYPE As Integer
+        TYPE_SHT3x = 0                          '静電容量式
+        TYPE_AD = 1                             '電気抵抗式
+    End Enum
+
+    'センサセル状態(RCS応答のフィールド1)
+    Public Enum EnumCELL_STATE As Integer
+        STATUS_NO_EXECUTE = 0                   '測定を行っていない
+        STATUS_AGING = 1                        'エージング中
+    End Enum
+
+    'USBデバイス接続チェック結果(Comm_DeviceCheck)
+    Public Enum EnumDEVICE_CHECK As Integer
+        DEVICE_CHECK_OK = 0                     '接続OK
     End Enum
 
     'メイン画面メッセージ
