@@ -37,7 +37,7 @@ Public Class FrmCellManage
         Call Button_Disable()
 
         With DlgFileLoad
-            .InitialDirectory = "C:\CALRORIX\Data"
+            .InitialDirectory = DATA_SAVE_FOLDER
             .DefaultExt = ".awcell"
             .FileName = "*.awcell"
             .Filter = My.Resources.USER_CELL_DATA_FILE_FILTER '読込ファイルフィルタ
@@ -85,7 +85,7 @@ Public Class FrmCellManage
             .AddExtension = True
             .Filter = My.Resources.AWCELL_FILE_FILTER
             .FilterIndex = 0
-            .InitialDirectory = "C:\CALRORIX\Data"
+            .InitialDirectory = DATA_SAVE_FOLDER
             .FileName = FileName
             .Title = My.Resources.CSV_FILE_SAVE_TITLE
             dlgresult = .ShowDialog

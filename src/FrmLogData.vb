@@ -140,7 +140,7 @@ Public Class FrmLogData
         ' 処理概要：ログファイル保存処理
         '---------------------------------------------------------------------------
         With dlgFileSave
-            .InitialDirectory = "C:\CALRORIX\Data"
+            .InitialDirectory = DATA_SAVE_FOLDER
             .DefaultExt = ".csv"
             .FileName = "*.csv"
             .Filter = My.Resources.CSV_FILE_FILTER

@@ -146,10 +146,10 @@ Public Class FrmMain
         End If
 
         ' フォルダがない場合は作成する処理
-        If System.IO.Directory.Exists("C:\CALRORIX\Data") = False Then
+        If System.IO.Directory.Exists(DATA_SAVE_FOLDER) = False Then
             ' ErrorLogFile_Save appends to a file in this folder and relies on the folder
             ' existing.
-            MkDir("C:\CALRORIX\Data")
+            MkDir(DATA_SAVE_FOLDER)
         End If
 
         ' コマンドライン引数ありの場合はデータファイル保存画面を表示するようにする
@@ -891,7 +891,7 @@ Public Class FrmMain
         Dim ErrWriter As StreamWriter
         ' Appends one line per failed reply in Shift-JIS, as "yyyy/MM/dd HH:mm:ss,<reply>". The
         ' "/" in the format is the culture's date separator.
-        ErrWriter = My.Computer.FileSystem.OpenTextFileWriter("C:\CALRORIX\Data\ErrorLog.txt", True, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        ErrWriter = My.Computer.FileSystem.OpenTextFileWriter(ERROR_LOG_FILE, True, System.Text.Encoding.GetEncoding("Shift-JIS"))
         ErrWriter.WriteLine(Now().ToString("yyyy/MM/dd HH:mm:ss") & "," & rdt)
         ErrWriter.Flush()
         ErrWriter.Close()

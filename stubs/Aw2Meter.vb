@@ -81,7 +81,7 @@ Friend Class Aw2Meter
                 Dim log() As Single = LogValues(CInt(a(0)))
                 Return "0RLG" & String.Concat(Enumerable.Range(0, (log.Length - 6) \ 4).Select(Function(i) "," & Record(log, i)))
             Case "ELF"
-                For Each key As String In Memory.Keys.Where(Function(k) k.StartsWith("log")).ToList()
+                For Each key As String In Memory.Keys.Where(Function(k) k.StartsWith("logfile")).ToList()
                     Memory.Remove(key)
                 Next
                 Save()
@@ -263,12 +263,12 @@ Friend Class Aw2Meter
     End Function
 
     Private Function LogCount() As Integer
-        Return Memory.Keys.Where(Function(k) k.StartsWith("log")).Count()
+        Return Memory.Keys.Where(Function(k) k.StartsWith("logfile")).Count()
     End Function
 
     ''' <summary>Log n: start time, interval, mode, judge time, judge range, digits, then Aw, cell temperature, temperature and humidity of each record.</summary>
     Private Function LogValues(ByVal n As Integer) As Single()
-        Return {0!}.Concat(Text("log" & n).Split(","c).Skip(1).Select(Function(v) Single.Parse(v, Inv))).ToArray()
+        Return {0!}.Concat(Text("logfile" & n).Split(","c).Skip(1).Select(Function(v) Single.Parse(v, Inv))).ToArray()
     End Function
 
     Private Shared Function Record(ByVal log() As Single, ByVal i As Integer) As String
@@ -284,7 +284,7 @@ Friend Class Aw2Meter
         Dim mode As Integer = CInt(log(2))
         Dim gains() As Single = Values(ModeKey(mode.ToString()) & "_coefs")
         Dim alarm As Boolean = gains(1) < Num("alarm_min") OrElse gains(1) > Num("alarm_max") OrElse gains(4) < Num("alarm_min") OrElse gains(4) > Num("alarm_max")
-        Return String.Join(",", {n.ToString(), Text("log" & n).Split(","c)(0).Substring(2), Record(log, records - 1), records.ToString(),
+        Return String.Join(",", {n.ToString(), Text("logfile" & n).Split(","c)(0).Substring(2), Record(log, records - 1), records.ToString(),
             CellCoefs("quick"), CellCoefs("stability"), Int("serial").ToString(), CInt(log(1)).ToString(), If(alarm, "1", "0"),
             Scaled(cellTemps.Min(), 10, "0"), Scaled(cellTemps.Max(), 10, "0"), If(cellTemps.Max() - cellTemps.Min() > Num("temp_range"), "1", "0"),
             CInt(log(5)).ToString(), mode.ToString(), CInt(log(3)).ToString(), Scaled(log(4), 10000, "0"),

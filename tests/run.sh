@@ -5,7 +5,8 @@ cd "$(dirname "$0")"
 dotnet build CALRORIX.Tests.vbproj -v q -nologo
 packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')
 set +e
-xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+# Mono keeps the registry settings under $HOME/.mono: the tests get a home of their own.
+HOME=$(mktemp -d) xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
   bin/Debug/net48/CALRORIX.Tests.dll -parallel none -noshadow "$@" | tee /tmp/calrorix-tests.log
 status=${PIPESTATUS[0]}
 set -e

@@ -1,0 +1,73 @@
+Imports System.Collections.Concurrent
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+''' <summary>
+''' Runs test bodies on one long-lived thread in a fresh working folder: WinForms controls and the
+''' My.Forms default instances belong to the thread that made them. While a body runs, message
+''' boxes are answered from a queue (OK when it is empty) and their titles recorded, and each
+''' other modal screen is handed to OnDialog, or closed when that is not set.
+''' </summary>
+Friend Module Ui
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private ReadOnly Answers As New Queue(Of DialogResult)
+    Private ReadOnly Handled As New HashSet(Of Form)
+    Public ReadOnly Titles As New List(Of String)
+    Public OnDialog As Action(Of Form)
+    Public ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly Worker As Thread = StartWorker()
+
+    Private Function StartWorker() As Thread
+        Dim t As New Thread(Sub()
+                                Directory.SetCurrentDirectory(Folder)
+                                Dim timer As New Windows.Forms.Timer With {.Interval = 20}
+                                AddHandler timer.Tick, AddressOf AnswerDialogs
+                                timer.Start()
+                                For Each item As Action In Work.GetConsumingEnumerable()
+                                    item()
+                                Next
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        Return t
+    End Function
+
+    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                If f.Visible AndAlso Handled.Add(f) Then
+                    Titles.Add(f.Text)
+                    f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                End If
+            ElseIf f.Modal AndAlso f.Visible AndAlso Handled.Add(f) Then
+                If OnDialog Is Nothing Then f.Close() Else OnDialog(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs body on the UI thread, answering message boxes with answers in turn.</summary>
+    Public Sub Run(body As Action, ParamArray answers() As DialogResult)
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim
+            Work.Add(Sub()
+                         Titles.Clear()
+                         OnDialog = Nothing
+                         Ui.Answers.Clear()
+                         For Each a As DialogResult In answers
+                             Ui.Answers.Enqueue(a)
+                         Next
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         End Try
+                         done.Set()
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+End Module
