@@ -83,7 +83,7 @@ Public Class FrmLogData
 
 
             ' テストメモ
-            TxtComment.Lines = .Comment
+            TxtComment.Lines = If(.Comment, {})
         End With
 
         ' 測定値データテーブルの中身を DataGridView にセットする

@@ -175,9 +175,7 @@ Module modRegistry
         SetData.JudgeRange = CSng(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeRange", "0.001"))
         SetData.LogInterval = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "LogInterval", "60"))
         SetData.ResponseTimeCal_MeasureTime = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_MeasureTime", "5"))
-        ' Windows registry value names are case-insensitive, so this key and the one written by
-        ' Reg_Save_Setup are the same entry.
-        SetData.ResponseTimeCal_LogInterval = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_LogINterval", "0"))
+        SetData.ResponseTimeCal_LogInterval = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_LogInterval", "0"))
     End Sub
 
     Public Sub Reg_Save_Setup()

@@ -43,7 +43,9 @@ Friend Module Ui
                     f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
                 End If
             ElseIf f.Modal AndAlso f.Visible AndAlso Handled.Add(f) Then
-                If OnDialog Is Nothing Then f.Close() Else OnDialog(f)
+                ' Later, outside this tick, so that the timer goes on answering what that shows.
+                Dim handler As Action(Of Form) = If(OnDialog, Sub(d) d.Close())
+                f.BeginInvoke(Sub() handler(f))
             End If
         Next
     End Sub
