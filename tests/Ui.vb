@@ -7,7 +7,7 @@ Imports System.Threading
 ''' <summary>
 ''' Runs test bodies on one long-lived thread in a fresh working folder: WinForms controls and the
 ''' My.Forms default instances belong to the thread that made them. While a body runs, message
-''' boxes are answered from a queue (OK when it is empty) and their titles recorded, and each
+''' boxes are answered from a queue (OK when it is empty) and their titles and texts recorded, and each
 ''' other modal screen is handed to OnDialog, or closed when that is not set.
 ''' </summary>
 Friend Module Ui
@@ -15,6 +15,7 @@ Friend Module Ui
     Private ReadOnly Answers As New Queue(Of DialogResult)
     Private ReadOnly Handled As New HashSet(Of Form)
     Public ReadOnly Titles As New List(Of String)
+    Public ReadOnly Messages As New List(Of String)
     Public OnDialog As Action(Of Form)
     Public ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
     Private ReadOnly Worker As Thread = StartWorker()
@@ -40,6 +41,7 @@ Friend Module Ui
             If f.GetType().Name = "MessageBoxForm" Then
                 If f.Visible AndAlso Handled.Add(f) Then
                     Titles.Add(f.Text)
+                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                     f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
                 End If
             ElseIf f.Modal AndAlso f.Visible AndAlso Handled.Add(f) Then
@@ -56,6 +58,7 @@ Friend Module Ui
         Using done As New ManualResetEventSlim
             Work.Add(Sub()
                          Titles.Clear()
+                         Messages.Clear()
                          OnDialog = Nothing
                          Ui.Answers.Clear()
                          For Each a As DialogResult In answers
