@@ -7,7 +7,8 @@ Imports System.Threading
 ''' <summary>
 ''' Runs test bodies on one long-lived thread in a fresh working folder: WinForms controls and the
 ''' My.Forms default instances belong to the thread that made them. While a body runs, message
-''' boxes are answered from a queue (OK when it is empty) and their titles and texts recorded, and each
+''' boxes are answered from a queue (OK when it is empty), their titles and texts recorded and
+''' handed to OnMessage first, and each
 ''' other modal screen is handed to OnDialog, or closed when that is not set.
 ''' </summary>
 Friend Module Ui
@@ -17,6 +18,7 @@ Friend Module Ui
     Public ReadOnly Titles As New List(Of String)
     Public ReadOnly Messages As New List(Of String)
     Public OnDialog As Action(Of Form)
+    Public OnMessage As Action(Of String)
     Public ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
     Private ReadOnly Worker As Thread = StartWorker()
 
@@ -42,6 +44,7 @@ Friend Module Ui
                 If f.Visible AndAlso Handled.Add(f) Then
                     Titles.Add(f.Text)
                     Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                    If OnMessage IsNot Nothing Then OnMessage(Messages.Last())
                     f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
                 End If
             ElseIf f.Modal AndAlso f.Visible AndAlso Handled.Add(f) Then
@@ -60,6 +63,7 @@ Friend Module Ui
                          Titles.Clear()
                          Messages.Clear()
                          OnDialog = Nothing
+                         OnMessage = Nothing
                          Ui.Answers.Clear()
                          For Each a As DialogResult In answers
                              Ui.Answers.Enqueue(a)
