@@ -19,7 +19,7 @@ Public Class AwCalTests
     End Sub
 
     ''' <summary>Runs the one-second sampling timer at a faster pace.</summary>
-    Private Shared Function SpeedUp(timer As Windows.Forms.Timer) As Windows.Forms.Timer
+    Friend Shared Function SpeedUp(timer As Windows.Forms.Timer) As Windows.Forms.Timer
         Dim watcher As New Windows.Forms.Timer With {.Interval = 10}
         AddHandler watcher.Tick, Sub()
                                      If timer.Interval = 1000 Then timer.Interval = 5
