@@ -499,7 +499,7 @@ Public Class FrmCellManage
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub TxtComment_GotFocus(sender As Object, e As EventArgs)
+    Private Sub TxtComment_GotFocus(sender As Object, e As EventArgs) Handles TxtComment.GotFocus
         With TxtComment
             ' IME is switched off first and then disabled, so the box ends with no IME input.
             .ImeMode = ImeMode.Off
@@ -511,7 +511,7 @@ Public Class FrmCellManage
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub TxtComment_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtComment_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtComment.Validating
         If Not IsAscNum(TxtComment.Text) Then
             Call DispMessage_Error_String()
             e.Cancel = True
@@ -523,7 +523,7 @@ Public Class FrmCellManage
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub TxtOperatorName_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtOperatorName_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtOperatorName.Validating
         If Not IsAscNum(TxtOperatorName.Text) Then
             Call DispMessage_Error_String()
             e.Cancel = True
