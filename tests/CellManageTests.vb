@@ -16,7 +16,7 @@ Public Class CellManageTests
                        Using main = MeterFile.ShowMain(), screen = OpenCell()
                            screen.BtnCellLoad.PerformClick()
                            Assert.Equal("001234", screen.UdSerialNo.Text)
-                           Assert.Equal({My.Resources.USER_LINE_TYPE_1, My.Resources.USER_LINE_TYPE_0}, {screen.LblQuickLineType.Text, screen.LblStabilityLineType.Text})
+                           Assert.Equal({USER_LINE_TYPE(1), USER_LINE_TYPE(0)}, {screen.LblQuickLineType.Text, screen.LblStabilityLineType.Text})
                            Assert.Equal({"0.330", "-0.003", "0.753", "-0.011"}, {screen.LblQuickStdAw1.Text, screen.LblQuickAdjAw1.Text, screen.LblQuickStdAw2.Text, screen.LblQuickAdjAw2.Text})
                            Assert.Equal({"0.753", "-0.007", ""}, {screen.LblStabilityStdAw1.Text, screen.LblStabilityAdjAw1.Text, screen.LblStabilityStdAw2.Text})
                            Assert.Equal({"0.740", "0.753", "0.013", "Lab A", "Sato"}, {screen.LblMeasure5MinValue.Text, screen.LblMeasureTimeValue.Text,

@@ -87,6 +87,7 @@ Public Class ResponseTimeTests
     <Fact>
     Public Sub AnAdCellMeasuresForAtLeastNineMinutes()
         Using meter As New MeterFile()
+            Dim measureTime As Decimal
             Ui.Run(Sub()
                        Using main = MeterFile.ShowMain()
                            OnDialog = Sub(f)
@@ -94,12 +95,13 @@ Public Class ResponseTimeTests
                                           screen.OptCellType_SHT3x.Checked = True
                                           screen.UdMeasureTime.Value = 6
                                           screen.OptCellType_AD.Checked = True
-                                          Assert.Equal(9D, screen.UdMeasureTime.Value)
-                                          screen.Close()
+                                          measureTime = screen.UdMeasureTime.Value
+                                          screen.BtnBack.PerformClick()
                                       End Sub
                            main.ToolStripMenuItem_ResponseTimeCal.PerformClick()
                        End Using
                    End Sub)
+            Assert.Equal(9D, measureTime)
         End Using
     End Sub
 

@@ -77,6 +77,10 @@ Friend Module Ui
                      End Sub)
             done.Wait()
         End Using
+        ' Fonts are freed by finalizers; letting them run while the UI thread is idle keeps
+        ' libgdiplus from freeing one while the UI thread draws with another.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 End Module
