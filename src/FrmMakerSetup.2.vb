@@ -3,6 +3,8 @@ Partial Public Class FrmMakerSetup
 
 
 	Private Sub FrmMaker_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+		' Six points and five segments per line type, as the handlers index them.
+		ReDim QuickMode(5), QuickModeCoefs(4), StabilityMode(5), StabilityModeCoefs(4)
 
 		UdCalCoefsAlarm_Min.Value = MakerSetData.CalCoefsAlarm_Min
 		UdCalCoefsAlarm_Max.Value = MakerSetData.CalCoefsAlarm_Max

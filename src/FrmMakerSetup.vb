@@ -67,14 +67,13 @@ Partial Class FrmMakerSetup
     ' ■30R042 2019 04 10
     Private QuickMode() As AwAdjust_t
     ''' <summary>
-    ''' Like QuickMode just above, this array has no bounds and is Nothing until sized, so check it
-    ''' before reading elements.
+    ''' Like QuickMode just above, this array is sized when the form loads.
     ''' </summary>
     Private QuickModeCoefs() As AwAdjustCoefs_t
 
     ''' <summary>
-    ''' StabilityMode and StabilityModeCoefs are declared without bounds, so each stays Nothing
-    ''' until it is sized or assigned; indexing one before that throws a NullReferenceException.
+    ''' StabilityMode and StabilityModeCoefs are declared without bounds and sized when the form
+    ''' loads.
     ''' </summary>
     Private StabilityMode() As AwAdjust_t
     Private StabilityModeCoefs() As AwAdjustCoefs_t

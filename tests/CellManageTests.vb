@@ -63,7 +63,7 @@ Public Class CellManageTests
             .Stability_Coefs = {New AwAdjustCoefs_t With {.Aw = 1, .a = 1.01, .b = 0}, New AwAdjustCoefs_t With {.Aw = 1, .a = 1, .b = 0}, Nothing},
             .Quick_StdAw = {0, 0.33, 0.753, 0.9}, .Stability_StdAw = {0, 0.753, 0, 0}}
         Dim file = Path.Combine(Ui.Folder, "cell.awcell")
-        Dim loaded As UserCellData_t
+        Dim loaded As New UserCellData_t
         Ui.Run(Sub()
                    Assert.Equal(0, UserCellData_FileSave(file, cell))
                    Assert.Equal(0, UserCellData_FileLoad(file, loaded))
