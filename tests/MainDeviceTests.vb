@@ -90,6 +90,7 @@ Public Class MainDeviceTests
                            Assert.Equal("001234", shown.TxtSerialNo.Text)
                            Assert.Equal(4, rows.Count)
                            Assert.Equal("3 02/14/2025 09:30:20 25.2 0.753 24.9 75.3", rows(2))
+                           Assert.Contains(My.Resources.MSG_QUERY_DATANOTSAVE_TITLE, Titles)
                        End Using
                    End Sub, DialogResult.Yes)
         End Using
@@ -117,6 +118,8 @@ Public Class MainDeviceTests
                            Assert.Contains("VELVADOR-TORRAREL", Titles)
                            Assert.False(shown)
                            Assert.Equal(My.Resources.LABEL_GET_LOGDATA_START, main.BtnGetLogData.Text)
+                           main.BtnGetInfo.PerformClick()
+                           Assert.Equal("3", main.LblLogFileCount.Text)
                        End Using
                    End Sub)
         End Using
