@@ -149,10 +149,8 @@ Friend Class Aw2Meter
                 Return Store(name, mode & "_coefs", Coefs(a, 2, 2))
             Case "WHC1"
                 Dim written As String = Coefs(a, 3, 2)
-                Dim lo As Single = Num("alarm_min"), hi As Single = Num("alarm_max")
-                Dim gains() As Single = {Nums(written)(1), Nums(written)(4)}
-                ' The coefficient alarm: a gain outside the alarm range is not accepted.
-                If gains.Any(Function(g) g < lo OrElse g > hi) Then Return "4WHC"
+                ' A gain outside the alarm range is not accepted.
+                If OutsideAlarm(Nums(written)) Then Return "4WHC"
                 Memory(ModeKey(a(1)) & "_type") = CInt(a(2)).ToString()
                 Return Store(name, ModeKey(a(1)) & "_coefs", written)
             Case "WCD3"
@@ -262,6 +260,12 @@ Friend Class Aw2Meter
         Return CSng(target + (from - target) * Math.Exp(-RunSeconds() / 90))
     End Function
 
+    ''' <summary>The coefficient alarm: either segment's gain a outside alarm_min..alarm_max.</summary>
+    Private Function OutsideAlarm(ByVal coefs() As Single) As Boolean
+        Dim lo As Single = Num("alarm_min"), hi As Single = Num("alarm_max")
+        Return {coefs(1), coefs(4)}.Any(Function(g) g < lo OrElse g > hi)
+    End Function
+
     Private Function LogCount() As Integer
         Return Memory.Keys.Where(Function(k) k.StartsWith("logfile")).Count()
     End Function
@@ -282,8 +286,7 @@ Friend Class Aw2Meter
         Dim records As Integer = (log.Length - 6) \ 4
         Dim cellTemps = Enumerable.Range(0, records).Select(Function(i) log(6 + i * 4 + 1)).ToArray()
         Dim mode As Integer = CInt(log(2))
-        Dim gains() As Single = Values(ModeKey(mode.ToString()) & "_coefs")
-        Dim alarm As Boolean = gains(1) < Num("alarm_min") OrElse gains(1) > Num("alarm_max") OrElse gains(4) < Num("alarm_min") OrElse gains(4) > Num("alarm_max")
+        Dim alarm As Boolean = OutsideAlarm(Values(ModeKey(mode.ToString()) & "_coefs"))
         Return String.Join(",", {n.ToString(), Text("logfile" & n).Split(","c)(0).Substring(2), Record(log, records - 1), records.ToString(),
             CellCoefs("quick"), CellCoefs("stability"), Int("serial").ToString(), CInt(log(1)).ToString(), If(alarm, "1", "0"),
             Scaled(cellTemps.Min(), 10, "0"), Scaled(cellTemps.Max(), 10, "0"), If(cellTemps.Max() - cellTemps.Min() > Num("temp_range"), "1", "0"),
