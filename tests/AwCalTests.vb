@@ -18,16 +18,6 @@ Public Class AwCalTests
         Next
     End Sub
 
-    ''' <summary>Runs the one-second sampling timer at a faster pace.</summary>
-    Friend Shared Function SpeedUp(timer As Windows.Forms.Timer) As Windows.Forms.Timer
-        Dim watcher As New Windows.Forms.Timer With {.Interval = 10}
-        AddHandler watcher.Tick, Sub()
-                                     If timer.Interval = 1000 Then timer.Interval = 5
-                                 End Sub
-        watcher.Start()
-        Return watcher
-    End Function
-
     <Fact>
     Public Sub SamplingThreePointsGivesTheCoefficientsAndOkWritesThem()
         Using meter As New MeterFile()

@@ -32,7 +32,7 @@ Public Class ResponseTimeTests
                                           seen.Add(screen.LblMessage.Text)
                                           screen.OptCellType_SHT3x.Checked = True
                                           screen.UdMeasureTime.Value = 5
-                                          Dim watcher = AwCalTests.SpeedUp(screen.TmrSampleInterval)
+                                          Dim watcher = SpeedUp(screen.TmrSampleInterval)
                                           Watch(screen, Function()
                                                             If seen.Last() <> screen.LblMessage.Text Then seen.Add(screen.LblMessage.Text)
                                                             If screen.LblResponseTimeAdjValue.Text = "" Then Return False

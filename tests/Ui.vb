@@ -55,6 +55,16 @@ Friend Module Ui
         Next
     End Sub
 
+    ''' <summary>Runs the one-second sampling timer at a faster pace.</summary>
+    Public Function SpeedUp(timer As Windows.Forms.Timer) As Windows.Forms.Timer
+        Dim watcher As New Windows.Forms.Timer With {.Interval = 10}
+        AddHandler watcher.Tick, Sub()
+                                     If timer.Interval = 1000 Then timer.Interval = 5
+                                 End Sub
+        watcher.Start()
+        Return watcher
+    End Function
+
     ''' <summary>Runs body on the UI thread, answering message boxes with answers in turn.</summary>
     Public Sub Run(body As Action, ParamArray answers() As DialogResult)
         Dim failure As Exception = Nothing
