@@ -248,7 +248,7 @@ Module modLogDataFile
 
                         Case "応答時間補正値", "Response Time Calibration Value"
                             '応答時間補正値
-                            LogFileInfo.LogFileData.ResponseTimeAdjValue = CInt(CSng(DataCell(1)))
+                            LogFileInfo.LogFileData.ResponseTimeAdjValue = CSng(DataCell(1))
 
                         Case Else
                             '測定データー

@@ -115,7 +115,7 @@ Module modUserType
         Dim MeasureMode As Integer
         Dim JudgeTime As Integer
         Dim JudgeRange As Single
-        Dim ResponseTimeAdjValue As Integer
+        Dim ResponseTimeAdjValue As Single
         Dim CellType As Integer
     End Structure
 

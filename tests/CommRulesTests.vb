@@ -41,16 +41,21 @@ Public Class CommRulesTests
 
     <Fact>
     Public Sub ASavedLogReadsBackTheSame()
+        Dim shownAdj As String = Nothing
         Using meter As New MeterFile()
             Ui.Run(Sub()
                        Using main = MeterFile.ShowMain()
                            main.BtnGetInfo.PerformClick()
-                           MainDeviceTests.PickRow(main, 2)
-                           OnDialog = Sub(f) f.Close()
+                           MainDeviceTests.PickRow(main, 1)
+                           OnDialog = Sub(f)
+                                          shownAdj = CType(f, FrmLogData).TxtResponseTime.Text
+                                          f.Close()
+                                      End Sub
                            main.BtnGetLogData.PerformClick()
                        End Using
                    End Sub, DialogResult.Yes, DialogResult.Yes)
         End Using
+        Assert.Equal("0.013", shownAdj)
         Dim file As String = Path.Combine(Ui.Folder, "log.csv")
         LogFileInfo.Person = "Tanaka"
         LogFileInfo.Comment = {"first line", "second"}
