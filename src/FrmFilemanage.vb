@@ -414,8 +414,10 @@ Public Class FrmFilemanage
   Private Sub PrtPreView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles prtPreView.Load
     ' The print preview's own first toolbar button prints straight to the current printer. It is
     ' swapped for a button with the same icon that opens printer selection first. Controls(1) is
-    ' taken to be the dialog's toolbar.
-    Dim toolStr As ToolStrip = CType(prtPreView.Controls(1), ToolStrip)
+    ' .NET's toolbar; Mono's dialog keeps a PrintPreviewControl there (its toolbar is a ToolBar), so
+    ' there the dialog's own toolbar is left as it is.
+    Dim toolStr As ToolStrip = TryCast(prtPreView.Controls(1), ToolStrip)
+    If toolStr Is Nothing Then Exit Sub
     ' 先頭の印刷ボタンを同じアイコンのボタンに置き換える
     Dim betsuImage As Image = toolStr.Items(0).Image
     Dim betsuButton As ToolStripButton = New ToolStripButton() _
