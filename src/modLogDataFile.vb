@@ -98,6 +98,9 @@ Module modLogDataFile
         'AW表示桁数
         SW.WriteLine(My.Resources.TITLE_AW_DISP_DIGIT & "," & LogFileInfo.LogFileData.AwDispDigit.ToString())
 
+        '応答時間補正値
+        SW.WriteLine(My.Resources.TITLE_RESPONSE_TIME_ADJ_VALUE & "," & LogFileInfo.LogFileData.ResponseTimeAdjValue.ToString("0.000"))
+
         ' A single measurement writes no count and no rows, and the loader then keeps LogDataCount
         ' at 1 from the measurement value line.
         If LogFileInfo.LogFileData.LogDataCount > 1 Then

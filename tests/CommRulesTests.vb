@@ -70,6 +70,7 @@ Public Class CommRulesTests
         Assert.Equal(saved.LogFileData.MeasureDateTime, LogFileInfo.LogFileData.MeasureDateTime)
         Assert.Equal(saved.LogFileData.SerialNo, LogFileInfo.LogFileData.SerialNo)
         Assert.Equal(saved.LogFileData.JudgeRange, LogFileInfo.LogFileData.JudgeRange)
+        Assert.Equal(0.013F, LogFileInfo.LogFileData.ResponseTimeAdjValue)
         Assert.Equal(records, MeasureData)
     End Sub
 
