@@ -506,7 +506,7 @@ Public Class FrmCal_Aw
         Next
 
         ' saving to setdata
-        For i = 1 To 3
+        For i = 1 To awdevice
             SetData.StdAw(i) = Aw_Std(i)
         Next
         ' saving to registry
@@ -997,8 +997,7 @@ Public Class FrmCal_Aw
 
 #Region "Reset Coefs Aw1 & Aw2"
     ''' <summary>
-    ''' Returns 1 when the device accepted the reset and 0 on failure. A value error leaves loopmode
-    ''' at -1, so the command is sent again.
+    ''' Returns 1 when the device accepted the reset and 0 on failure, a value error included.
     ''' </summary>
     Private Function Aw_CoefsReset(ByVal mode As Integer) As Integer
         Dim state As EnumCOMM_RESPONSE
@@ -1028,6 +1027,7 @@ Public Class FrmCal_Aw
                             Call DispMessage_Error_CommTimeout()
                         End If
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
+                        loopmode = 0        'Exit loop and return Failure
                     Case Else
                         loopmode = 0        'Exit loop and return Failure
                 End Select
@@ -1209,6 +1209,8 @@ Public Class FrmCal_Aw
 
                             Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                                 Call DispMessage_Error_NotAccept()
+                                Call Stop_MeasureTimer()
+                                Call Stop_SampleTimer()
                                 GoTo NGOUT
                             Case Else
                                 mySampleStatus = EnumSampleStatus.mcSAMPLE_ERROR_STOP

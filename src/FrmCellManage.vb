@@ -49,6 +49,7 @@ Public Class FrmCellManage
 
                     '受感部データのクリア
                     Call CellData_Init()
+                    myCellDataLoadFlag = False
 
                     '受感部データファイル読込
                     If UserCellData_FileLoad(DlgFileLoad.FileName, myUserCellData) = -1 Then
@@ -175,70 +176,77 @@ Public Class FrmCellManage
 
                 Select Case retResult
                     Case EnumCOMM_RESPONSE.COMM_RES_OK
-                        '受感部データ読込処理 （返信データはカンマ区切りデータ取得
-                        datArray = datStr.Split(","c)
+                        Try
+                            '受感部データ読込処理 （返信データはカンマ区切りデータ取得
+                            datArray = datStr.Split(","c)
 
-                        With myUserCellData
+                            With myUserCellData
 
-                            ' ReDim (3) gives indices 0 to 3: coefficient sets use 0 and 1, check
-                            ' values use 1 to 3, and index 0 of the check arrays is not used.
-                            ReDim .Quick_Coefs(3)           'AW補正係数の配列数を4個に設定
-                            ReDim .Quick_StdAw(3)           '確認用の値の配列数を 4個設定
-                            ReDim .Stability_Coefs(3)       'AW補正係数の配列数を4個に設定
-                            ReDim .Stability_StdAw(3)       '確認用の値の配列数を 4個設定
+                                ' ReDim (3) gives indices 0 to 3: coefficient sets use 0 and 1, check
+                                ' values use 1 to 3, and index 0 of the check arrays is not used.
+                                ReDim .Quick_Coefs(3)           'AW補正係数の配列数を4個に設定
+                                ReDim .Quick_StdAw(3)           '確認用の値の配列数を 4個設定
+                                ReDim .Stability_Coefs(3)       'AW補正係数の配列数を4個に設定
+                                ReDim .Stability_StdAw(3)       '確認用の値の配列数を 4個設定
 
-                            .SerialNo = CInt(datArray(1))         'シリアル番号設定
-                            .Quick_LineType = CInt(datArray(2))   '直線タイプ（※数値データ）
+                                .SerialNo = CInt(datArray(1))         'シリアル番号設定
+                                .Quick_LineType = CInt(datArray(2))   '直線タイプ（※数値データ）
 
-                            '速応性AW補正値
-                            For Index = 0 To 1
-                                ' Aw is sent in thousandths and a, b in hundred-thousandths, for
-                                ' example "750" gives 0.750 and "98500" gives 0.985.
-                                .Quick_Coefs(Index).Aw = CInt(datArray(Index * 3 + 3)) / 1000.0F         '確認用 Aw
-                                .Quick_Coefs(Index).a = CSng(datArray(Index * 3 + 4)) / 100000         'AW補正値 a
-                                .Quick_Coefs(Index).b = CSng(datArray(Index * 3 + 5)) / 100000         'AW補正値 b
-                            Next
+                                '速応性AW補正値
+                                For Index = 0 To 1
+                                    ' Aw is sent in thousandths and a, b in hundred-thousandths, for
+                                    ' example "750" gives 0.750 and "98500" gives 0.985.
+                                    .Quick_Coefs(Index).Aw = CInt(datArray(Index * 3 + 3)) / 1000.0F         '確認用 Aw
+                                    .Quick_Coefs(Index).a = CSng(datArray(Index * 3 + 4)) / 100000         'AW補正値 a
+                                    .Quick_Coefs(Index).b = CSng(datArray(Index * 3 + 5)) / 100000         'AW補正値 b
+                                Next
 
-                            .Stability_LineType = CInt(datArray(9))   '直線タイプ（※数値データ）(10番目トークン）
+                                .Stability_LineType = CInt(datArray(9))   '直線タイプ（※数値データ）(10番目トークン）
 
-                            '安定性AW補正値
-                            For Index = 0 To 1
-                                .Stability_Coefs(Index).Aw = CInt(datArray(Index * 3 + 10)) / 1000.0F    '確認用 Aw
-                                .Stability_Coefs(Index).a = CSng(datArray(Index * 3 + 11)) / 100000        'AW補正値 a
-                                .Stability_Coefs(Index).b = CSng(datArray(Index * 3 + 12)) / 100000        'AW補正値 b
-                            Next
+                                '安定性AW補正値
+                                For Index = 0 To 1
+                                    .Stability_Coefs(Index).Aw = CInt(datArray(Index * 3 + 10)) / 1000.0F    '確認用 Aw
+                                    .Stability_Coefs(Index).a = CSng(datArray(Index * 3 + 11)) / 100000        'AW補正値 a
+                                    .Stability_Coefs(Index).b = CSng(datArray(Index * 3 + 12)) / 100000        'AW補正値 b
+                                Next
 
-                            ' Sent in thousandths, for example "12345" gives 12.345.
-                            .Measure5MinValue = CSng(datArray(16)) / 1000                   '5分間計測値 Avg
-                            .MeasureTimeValue = CSng(datArray(17)) / 1000                   '応答時間計測値 Avg
-                            .ResponseTimeAdjValue = CSng(datArray(18)) / 1000               '応答時間補正値 Avg
+                                ' Sent in thousandths, for example "12345" gives 12.345.
+                                .Measure5MinValue = CSng(datArray(16)) / 1000                   '5分間計測値 Avg
+                                .MeasureTimeValue = CSng(datArray(17)) / 1000                   '応答時間計測値 Avg
+                                .ResponseTimeAdjValue = CSng(datArray(18)) / 1000               '応答時間補正値 Avg
 
-                            ' The token must have at least 16 characters or Substring throws;
-                            ' anything past 16 characters is dropped before trimming.
-                            .Comment = Trim(datArray(19).Substring(0, 16))          'コメント
-                            .OperatorName = Trim(datArray(20).Substring(0, 16))     'オペレーター名
+                                ' The token must have at least 16 characters or Substring throws;
+                                ' anything past 16 characters is dropped before trimming.
+                                .Comment = Trim(datArray(19).Substring(0, 16))          'コメント
+                                .OperatorName = Trim(datArray(20).Substring(0, 16))     'オペレーター名
 
-                            '速応性AW確認用データ y（Index i = 1～3）
-                            For Index = 1 To 3
-                                ' Index 1 to 3 reads tokens 21 to 23, in thousandths.
-                                .Quick_StdAw(Index) = CSng(datArray(Index - 1 + 21)) / 1000          '速応性 Aw確認用データ y/100 -y を実現するため
-                            Next
+                                '速応性AW確認用データ y（Index i = 1～3）
+                                For Index = 1 To 3
+                                    ' Index 1 to 3 reads tokens 21 to 23, in thousandths.
+                                    .Quick_StdAw(Index) = CSng(datArray(Index - 1 + 21)) / 1000          '速応性 Aw確認用データ y/100 -y を実現するため
+                                Next
 
-                            '安定性AW確認用データ y（Index i = 1～3）
-                            For Index = 1 To 3
-                                ' Only the first four characters of tokens 24 to 26 are parsed,
-                                ' and a shorter token throws; for example "0750" gives 0.750.
-                                .Stability_StdAw(Index) = CSng(datArray(Index - 1 + 24).Substring(0, 4)) / 1000
-                            Next
+                                '安定性AW確認用データ y（Index i = 1～3）
+                                For Index = 1 To 3
+                                    ' Only the first four characters of tokens 24 to 26 are parsed,
+                                    ' and a shorter token throws; for example "0750" gives 0.750.
+                                    .Stability_StdAw(Index) = CSng(datArray(Index - 1 + 24).Substring(0, 4)) / 1000
+                                Next
 
-                        End With
+                            End With
 
-                        Call Disp_UserCellData()    '受感部データ表示
-                        ' Reached only after every token has parsed and been shown, so a parse
-                        ' exception leaves the flag False.
-                        myCellDataLoadFlag = True
+                            Call Disp_UserCellData()    '受感部データ表示
+                            ' Reached only after every token has parsed and been shown, so a parse
+                            ' exception leaves the flag False.
+                            myCellDataLoadFlag = True
 
-                        result = STATE_DONE
+                            result = STATE_DONE
+                        Catch ex As Exception
+                            ' A reply with too few fields, a short text field or a non-numeric
+                            ' value is an info error; the read ends with the flag still False.
+                            Call DispMessage_Error_Info()
+                            result = STATE_NET
+                        End Try
 
                     ' Value and EEPROM errors end the command without a message or retry; only
                     ' NOTACCEPT and a third timeout show one.

@@ -403,6 +403,7 @@ Public Class FrmFilemanage
 
     '***** 印刷ページ数の設定 *****
     e.HasMorePages = False
+    prtFont.Dispose()
   End Sub
 
   '***************************************************************************************

@@ -253,6 +253,7 @@ Public Class FrmMain
         '接続認識確認 CALRORIX
         ret = Comm_DeviceCheck()
         If ret = EnumCOMM_RESPONSE.COMM_RES_OK Then  '接続確認OK
+            RetryCount = 0
             Do
                 ' Lets queued window messages, including timer ticks, run between attempts.
                 Application.DoEvents()
@@ -276,10 +277,11 @@ Public Class FrmMain
             ' The device is closed before either the dialog or the message is shown.
             Usb_DeviceClose()
 
-            If Mode = 0 Then
+            ' After three timeouts ret is not OK, and neither the screen nor the message shows.
+            If ret = EnumCOMM_RESPONSE.COMM_RES_OK AndAlso Mode = 0 Then
                 FrmResponseTime.ShowDialog()
                 FrmResponseTime.Dispose()
-            Else
+            ElseIf ret = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 DispMessage_Error_CellConnect()
 
             End If
@@ -460,6 +462,7 @@ Public Class FrmMain
         If ret = EnumCOMM_RESPONSE.COMM_RES_OK Then  '接続確認OK
 
             ' 識別コマンド受信（RID）
+            RetryCount = 0
             Do
                 Application.DoEvents()
                 rid = ""
@@ -469,7 +472,9 @@ Public Class FrmMain
                     RetryCount += 1
                     If RetryCount >= 3 Then
                         DispMessage_Error_CommTimeout()
-                        Exit Do
+                        Usb_DeviceClose()
+                        Button_Enable()
+                        Exit Sub
                     End If
 
                 ElseIf ret = EnumCOMM_RESPONSE.COMM_RES_OK Then
@@ -491,7 +496,9 @@ Public Class FrmMain
 
                     If Trim(st(6).Substring(0, 3)) <> "AW2" Then
                         DispMessage_Error_Info()
-                        Exit Do
+                        Usb_DeviceClose()
+                        Button_Enable()
+                        Exit Sub
                     End If
 
                     Id = st(0).Substring(1, 1)
@@ -507,6 +514,7 @@ Public Class FrmMain
             Loop Until ret = EnumCOMM_RESPONSE.COMM_RES_OK
 
             ' 時計読み取りコマンド送信（RCL）
+            RetryCount = 0
             Do
                 Application.DoEvents()
                 rcl = ""
@@ -711,6 +719,7 @@ Public Class FrmMain
         If ret = EnumCOMM_RESPONSE.COMM_RES_OK Then  '接続確認OK
 
             ' ログ消去コマンド受信（ELF）
+            RetryCount = 0
             Do
                 Application.DoEvents()
                 rdt = ""
@@ -777,6 +786,7 @@ Public Class FrmMain
         If ret = EnumCOMM_RESPONSE.COMM_RES_OK Then  '接続確認OK
 
             ' 時計設定コマンド受信（WCL）
+            RetryCount = 0
             Do
                 Application.DoEvents()
                 rdt = ""
@@ -792,14 +802,16 @@ Public Class FrmMain
                     ' now holds.
                     DispMessage_Finish_SetClock()
 
-                ElseIf ret = EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT Then
+                Else
+                    ' A rejected setting ends the loop; the clock is then read back as it is.
                     DispMessage_Error_SetClock()
-
+                    Exit Do
                 End If
 
             Loop Until ret = EnumCOMM_RESPONSE.COMM_RES_OK
 
             ' 時計読み取りコマンド送信（RCL）
+            RetryCount = 0
             Do
                 Application.DoEvents()
                 rdt = ""
@@ -822,7 +834,7 @@ Public Class FrmMain
                     DeviceInfo.Clock = New Date(Year, Mon, Day, Hour, Min, Sec).ToString(My.Resources.CLOCK_DATETIME_FORMAT)
                 Else
                     DispMessage_Error_SetClock()
-
+                    Exit Do
                 End If
 
             Loop Until ret = EnumCOMM_RESPONSE.COMM_RES_OK
@@ -1586,7 +1598,8 @@ Public Class FrmMain
         BtnGetInfo.Enabled = True
         BtnSetClock.Enabled = True
         BtnGetInfo.Enabled = True
-        BtnLogErase.Enabled = True
+        ' Erase is offered only while the meter last read holds logs.
+        BtnLogErase.Enabled = (DeviceInfo.LogFileCount > 0)
         BtnSetClock.Enabled = True
         GrpMeasureMode.Enabled = True
         GrpAwDispDigit.Enabled = True

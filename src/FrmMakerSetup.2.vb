@@ -231,8 +231,8 @@ Partial Public Class FrmMakerSetup
 		' All six boxes are stored, including disabled ones, so their values survive a later
 		' change of line type.
 		For idx = 0 To 5
-			MakerSetData.AwAdjust_QuickMode_Aw(idx) = CType(TxtAwAdjust_QuickMode_Aw(idx + 1).Text, Single)
-			MakerSetData.AwAdjust_QuickMode_Adjust(idx) = CType(TxtAwAdjust_QuickMode_Adj(idx + 1).Text, Single)
+			MakerSetData.AwAdjust_QuickMode_Aw(idx) = If(IsNumeric(TxtAwAdjust_QuickMode_Aw(idx + 1).Text), CSng(TxtAwAdjust_QuickMode_Aw(idx + 1).Text), 0)
+			MakerSetData.AwAdjust_QuickMode_Adjust(idx) = If(IsNumeric(TxtAwAdjust_QuickMode_Adj(idx + 1).Text), CSng(TxtAwAdjust_QuickMode_Adj(idx + 1).Text), 0)
 		Next
 		Call Reg_Save_MakerSetup_AwAdjust_QuickMode()
 		' Each segment stores slope a and intercept b through its two end points. For example,

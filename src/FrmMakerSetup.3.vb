@@ -56,8 +56,8 @@ Partial Public Class FrmMakerSetup
 
         ' All six boxes are stored, including those past the selected point count.
         For i = 0 To 5
-            MakerSetData.AwAdjust_StabilityMode_Aw(i) = TxtAwAdjust_StabilityMode_Aw(i + 1).Text
-            MakerSetData.AwAdjust_StabilityMode_Adjust(i) = TxtAwAdjust_StabilityMode_Adj(i + 1).Text
+            MakerSetData.AwAdjust_StabilityMode_Aw(i) = If(IsNumeric(TxtAwAdjust_StabilityMode_Aw(i + 1).Text), CSng(TxtAwAdjust_StabilityMode_Aw(i + 1).Text), 0)
+            MakerSetData.AwAdjust_StabilityMode_Adjust(i) = If(IsNumeric(TxtAwAdjust_StabilityMode_Adj(i + 1).Text), CSng(TxtAwAdjust_StabilityMode_Adj(i + 1).Text), 0)
         Next
 
         ' This is saved locally before writing to the instrument, so the local copy changes even

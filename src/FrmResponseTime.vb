@@ -519,7 +519,7 @@ Public Class FrmResponseTime
     ''' <remarks></remarks>
     Private Function MeasureData_CsvFileSave(ByVal InitFileName As String) As Integer
 
-        Dim objWriter As System.IO.StreamWriter   'ストリームオブジェクト
+        Dim objWriter As System.IO.StreamWriter = Nothing   'ストリームオブジェクト
         Dim i As Integer                          'インデックス
         Dim file_result As System.Windows.Forms.DialogResult 'ファイルダイアログボタン戻値
         Dim returncode As Integer                 'ファイル操作結果
@@ -608,7 +608,8 @@ Public Class FrmResponseTime
                     returncode = 0
                 Catch ex As Exception
                     ' Any exception in the block, including the registry save, is reported as a
-                    ' file error.
+                    ' file error, and the file is let go.
+                    If objWriter IsNot Nothing Then objWriter.Close()
                     returncode = 1  'ファイル操作エラー
                 End Try
 
@@ -819,6 +820,9 @@ Public Class FrmResponseTime
 
             'ログインターバル(秒)
             myLogIntervalTime = 0
+
+            ' An end flag left by a run that was cancelled in state 3 must not end this run.
+            myMeasureEndFlag = False
 
             '測定値初期化
             LblMeasure5minValue.Text = ""      '5分経過時温度センサー値

@@ -4,13 +4,19 @@ Imports System.IO
 
 Module ModCellDataFile
     ''' <summary>
+    ''' Numbers in these files are written and read with "." as the decimal mark in every culture,
+    ''' so a comma is only ever a field separator.
+    ''' </summary>
+    Private ReadOnly FileCulture As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
+
+    ''' <summary>
     ''' Overwrites the file at FullPath with one "label,value" line per field. Each TITLE_* resource
     ''' must equal one of the labels UserCellData_FileLoad matches, or that line is skipped on load.
     ''' Returns 0 on success and 1 on any exception.
     ''' </summary>
     Public Function UserCellData_FileSave(ByVal FullPath As String, ByRef usercell As UserCellData_t) As Integer
         Dim ret As Integer
-        Dim Fo As StreamWriter
+        Dim Fo As StreamWriter = Nothing
         Dim fname As String
 
         fname = Path.GetFileName(FullPath)
@@ -24,23 +30,24 @@ Module ModCellDataFile
             Fo.WriteLine(My.Resources.TITLE_SERIAL_NO & "," & usercell.SerialNo.ToString("000000"))
             ' Only coefficient sets 0 and 1 are stored, and they follow the line type: Aw, a, b,
             ' then Aw, a, b.
-            Fo.WriteLine(My.Resources.TITLE_CELL_STABILITY_COEFS & "," & usercell.Stability_LineType.ToString & "," & usercell.Stability_Coefs(0).Aw.ToString("0.000") & "," & usercell.Stability_Coefs(0).a.ToString("0.00000") & "," & usercell.Stability_Coefs(0).b.ToString("0.00000") & "," & usercell.Stability_Coefs(1).Aw.ToString("0.000") & "," & usercell.Stability_Coefs(1).a.ToString("0.00000") & "," & usercell.Stability_Coefs(1).b.ToString("0.00000"))
-            Fo.WriteLine(My.Resources.TITLE_CELL_QUICK_COEFS & "," & usercell.Quick_LineType.ToString & "," & usercell.Quick_Coefs(0).Aw.ToString("0.000") & "," & usercell.Quick_Coefs(0).a.ToString("0.00000") & "," & usercell.Quick_Coefs(0).b.ToString("0.00000") & "," & usercell.Quick_Coefs(1).Aw.ToString("0.000") & "," & usercell.Quick_Coefs(1).a.ToString("0.00000") & "," & usercell.Quick_Coefs(1).b.ToString("0.00000"))
-            Fo.WriteLine(My.Resources.TITLE_MEASURE_5MIN_VALUE & "," & usercell.Measure5MinValue.ToString("0.000"))
-            Fo.WriteLine(My.Resources.TITLE_MEASURE_TIME_VALUE & "," & usercell.MeasureTimeValue.ToString("0.000"))
-            Fo.WriteLine(My.Resources.TITLE_RESPONSE_TIME_ADJ_VALUE & "," & usercell.ResponseTimeAdjValue.ToString("0.000"))
+            Fo.WriteLine(My.Resources.TITLE_CELL_STABILITY_COEFS & "," & usercell.Stability_LineType.ToString & "," & usercell.Stability_Coefs(0).Aw.ToString("0.000", FileCulture) & "," & usercell.Stability_Coefs(0).a.ToString("0.00000", FileCulture) & "," & usercell.Stability_Coefs(0).b.ToString("0.00000", FileCulture) & "," & usercell.Stability_Coefs(1).Aw.ToString("0.000", FileCulture) & "," & usercell.Stability_Coefs(1).a.ToString("0.00000", FileCulture) & "," & usercell.Stability_Coefs(1).b.ToString("0.00000", FileCulture))
+            Fo.WriteLine(My.Resources.TITLE_CELL_QUICK_COEFS & "," & usercell.Quick_LineType.ToString & "," & usercell.Quick_Coefs(0).Aw.ToString("0.000", FileCulture) & "," & usercell.Quick_Coefs(0).a.ToString("0.00000", FileCulture) & "," & usercell.Quick_Coefs(0).b.ToString("0.00000", FileCulture) & "," & usercell.Quick_Coefs(1).Aw.ToString("0.000", FileCulture) & "," & usercell.Quick_Coefs(1).a.ToString("0.00000", FileCulture) & "," & usercell.Quick_Coefs(1).b.ToString("0.00000", FileCulture))
+            Fo.WriteLine(My.Resources.TITLE_MEASURE_5MIN_VALUE & "," & usercell.Measure5MinValue.ToString("0.000", FileCulture))
+            Fo.WriteLine(My.Resources.TITLE_MEASURE_TIME_VALUE & "," & usercell.MeasureTimeValue.ToString("0.000", FileCulture))
+            Fo.WriteLine(My.Resources.TITLE_RESPONSE_TIME_ADJ_VALUE & "," & usercell.ResponseTimeAdjValue.ToString("0.000", FileCulture))
             ' The loader keeps only the text before the first comma, so a comma here cuts the
             ' comment short on reload.
             Fo.WriteLine(My.Resources.TITLE_COMMENT & "," & Trim(usercell.Comment))
             Fo.WriteLine(My.Resources.TITLE_OPERATOR_NAME & "," & Trim(usercell.OperatorName))
             ' Element 0 of each StdAw array is not written; only indexes 1 to 3 are.
-            Fo.WriteLine(My.Resources.TITLE_STDAW & "," & usercell.Stability_StdAw(1).ToString("0.000") & "," & usercell.Stability_StdAw(2).ToString("0.000") & "," & usercell.Stability_StdAw(3).ToString("0.000") & "," & usercell.Quick_StdAw(1).ToString("0.000") & "," & usercell.Quick_StdAw(2).ToString("0.000") & "," & usercell.Quick_StdAw(3).ToString("0.000"))
+            Fo.WriteLine(My.Resources.TITLE_STDAW & "," & usercell.Stability_StdAw(1).ToString("0.000", FileCulture) & "," & usercell.Stability_StdAw(2).ToString("0.000", FileCulture) & "," & usercell.Stability_StdAw(3).ToString("0.000", FileCulture) & "," & usercell.Quick_StdAw(1).ToString("0.000", FileCulture) & "," & usercell.Quick_StdAw(2).ToString("0.000", FileCulture) & "," & usercell.Quick_StdAw(3).ToString("0.000", FileCulture))
 
             Fo.Flush()
             Fo.Close()
 
             ret = 0
         Catch ex As Exception
+            If Fo IsNot Nothing Then Fo.Close()
             ret = 1
         End Try
         Return ret
@@ -80,30 +87,30 @@ Module ModCellDataFile
                             ' ReDim (2) makes elements 0 to 2, but only 0 and 1 are read.
                             ReDim usercell.Quick_Coefs(2)
                             usercell.Quick_LineType = Buf(1)
-                            usercell.Quick_Coefs(0).Aw = Buf(2)
-                            usercell.Quick_Coefs(0).a = Buf(3)
-                            usercell.Quick_Coefs(0).b = Buf(4)
-                            usercell.Quick_Coefs(1).Aw = Buf(5)
-                            usercell.Quick_Coefs(1).a = Buf(6)
-                            usercell.Quick_Coefs(1).b = Buf(7)
+                            usercell.Quick_Coefs(0).Aw = Single.Parse(Buf(2), FileCulture)
+                            usercell.Quick_Coefs(0).a = Single.Parse(Buf(3), FileCulture)
+                            usercell.Quick_Coefs(0).b = Single.Parse(Buf(4), FileCulture)
+                            usercell.Quick_Coefs(1).Aw = Single.Parse(Buf(5), FileCulture)
+                            usercell.Quick_Coefs(1).a = Single.Parse(Buf(6), FileCulture)
+                            usercell.Quick_Coefs(1).b = Single.Parse(Buf(7), FileCulture)
 
                         Case "スタビリティモード校正係数", "Stability Mode Calibration Factor"
                             ReDim usercell.Stability_Coefs(2)
                             usercell.Stability_LineType = Buf(1)
-                            usercell.Stability_Coefs(0).Aw = Buf(2)
-                            usercell.Stability_Coefs(0).a = Buf(3)
-                            usercell.Stability_Coefs(0).b = Buf(4)
-                            usercell.Stability_Coefs(1).Aw = Buf(5)
-                            usercell.Stability_Coefs(1).a = Buf(6)
-                            usercell.Stability_Coefs(1).b = Buf(7)
+                            usercell.Stability_Coefs(0).Aw = Single.Parse(Buf(2), FileCulture)
+                            usercell.Stability_Coefs(0).a = Single.Parse(Buf(3), FileCulture)
+                            usercell.Stability_Coefs(0).b = Single.Parse(Buf(4), FileCulture)
+                            usercell.Stability_Coefs(1).Aw = Single.Parse(Buf(5), FileCulture)
+                            usercell.Stability_Coefs(1).a = Single.Parse(Buf(6), FileCulture)
+                            usercell.Stability_Coefs(1).b = Single.Parse(Buf(7), FileCulture)
 
                         ' Any of these four labels fills Measure5MinValue.
                         Case "5分経過時測定値", "Measured Value after 5 minutes", "規定時間経過時測定値", "Measured Value after Regulation Time"
-                            usercell.Measure5MinValue = Buf(1)
+                            usercell.Measure5MinValue = Single.Parse(Buf(1), FileCulture)
                         Case "測定時間経過時測定値", "Measured Value after Measurement Time"
-                            usercell.MeasureTimeValue = Buf(1)
+                            usercell.MeasureTimeValue = Single.Parse(Buf(1), FileCulture)
                         Case "応答時間補正値", "Response Time Calibration Value"
-                            usercell.ResponseTimeAdjValue = Buf(1)
+                            usercell.ResponseTimeAdjValue = Single.Parse(Buf(1), FileCulture)
                         Case "備考", "Comments"
                             usercell.Comment = Trim(Buf(1))
                         Case "作業者名", "Operator's name"
@@ -113,12 +120,12 @@ Module ModCellDataFile
                             ' reset to zero.
                             ReDim usercell.Quick_StdAw(3)
                             ReDim usercell.Stability_StdAw(3)
-                            usercell.Stability_StdAw(1) = CSng(Buf(1))
-                            usercell.Stability_StdAw(2) = CSng(Buf(2))
-                            usercell.Stability_StdAw(3) = CSng(Buf(3))
-                            usercell.Quick_StdAw(1) = CSng(Buf(4))
-                            usercell.Quick_StdAw(2) = CSng(Buf(5))
-                            usercell.Quick_StdAw(3) = CSng(Buf(6))
+                            usercell.Stability_StdAw(1) = Single.Parse(Buf(1), FileCulture)
+                            usercell.Stability_StdAw(2) = Single.Parse(Buf(2), FileCulture)
+                            usercell.Stability_StdAw(3) = Single.Parse(Buf(3), FileCulture)
+                            usercell.Quick_StdAw(1) = Single.Parse(Buf(4), FileCulture)
+                            usercell.Quick_StdAw(2) = Single.Parse(Buf(5), FileCulture)
+                            usercell.Quick_StdAw(3) = Single.Parse(Buf(6), FileCulture)
                     End Select
                 Next line
                 ret = 0
@@ -139,7 +146,7 @@ Module ModCellDataFile
     ''' </summary>
     Function MakerCellData_FileSave(ByVal FullPath As String, ByRef Quick_LineType As Integer, ByRef QuickCoefs() As AwAdjustCoefs_t, ByRef Stability_LineType As Integer, ByRef StabilityCoefs() As AwAdjustCoefs_t) As Integer
         Dim ret As Integer
-        Dim Fo As StreamWriter
+        Dim Fo As StreamWriter = Nothing
         Dim fname As String
         Dim Buf As String
         Dim spt_no As Integer
@@ -155,12 +162,12 @@ Module ModCellDataFile
             For spt_no = 1 To 5
                 ' Each point adds three fields, so after the label and line type a line holds 17
                 ' fields.
-                Buf &= "," & QuickCoefs(spt_no - 1).Aw.ToString("0.000") & "," & QuickCoefs(spt_no - 1).a.ToString & "," & QuickCoefs(spt_no - 1).b.ToString
+                Buf &= "," & QuickCoefs(spt_no - 1).Aw.ToString("0.000", FileCulture) & "," & QuickCoefs(spt_no - 1).a.ToString(FileCulture) & "," & QuickCoefs(spt_no - 1).b.ToString(FileCulture)
             Next
             Fo.WriteLine(My.Resources.TITLE_MAKER_CELL_QUICK & "," & Quick_LineType.ToString & Buf)
             Buf = ""
             For spt_no = 1 To 5
-                Buf &= "," & StabilityCoefs(spt_no - 1).Aw.ToString("0.000") & "," & StabilityCoefs(spt_no - 1).a.ToString & "," & StabilityCoefs(spt_no - 1).b.ToString
+                Buf &= "," & StabilityCoefs(spt_no - 1).Aw.ToString("0.000", FileCulture) & "," & StabilityCoefs(spt_no - 1).a.ToString(FileCulture) & "," & StabilityCoefs(spt_no - 1).b.ToString(FileCulture)
             Next
             Fo.WriteLine(My.Resources.TITLE_MAKER_CELL_STABILITY & "," & Stability_LineType.ToString & Buf)
 
@@ -169,6 +176,7 @@ Module ModCellDataFile
 
             ret = 0
         Catch ex As Exception
+            If Fo IsNot Nothing Then Fo.Close()
             ret = 1
         End Try
         Return ret
@@ -204,17 +212,17 @@ Module ModCellDataFile
                             For spt_no = 0 To 4
                                 ' Point n is read from fields 2+3n to 4+3n, e.g. point 4 from
                                 ' fields 14, 15 and 16.
-                                QuickCoefs(spt_no).Aw = Buf(2 + spt_no * 3)
-                                QuickCoefs(spt_no).a = Buf(3 + spt_no * 3)
-                                QuickCoefs(spt_no).b = Buf(4 + spt_no * 3)
+                                QuickCoefs(spt_no).Aw = Single.Parse(Buf(2 + spt_no * 3), FileCulture)
+                                QuickCoefs(spt_no).a = Single.Parse(Buf(3 + spt_no * 3), FileCulture)
+                                QuickCoefs(spt_no).b = Single.Parse(Buf(4 + spt_no * 3), FileCulture)
                             Next
 
                         Case "スタビリティモード補正係数", "Stability Mode Calibration Factor"
                             Stability_LineType = Buf(1)
                             For spt_no = 0 To 4
-                                StabilityCoefs(spt_no).Aw = Buf(2 + spt_no * 3)
-                                StabilityCoefs(spt_no).a = Buf(3 + spt_no * 3)
-                                StabilityCoefs(spt_no).b = Buf(4 + spt_no * 3)
+                                StabilityCoefs(spt_no).Aw = Single.Parse(Buf(2 + spt_no * 3), FileCulture)
+                                StabilityCoefs(spt_no).a = Single.Parse(Buf(3 + spt_no * 3), FileCulture)
+                                StabilityCoefs(spt_no).b = Single.Parse(Buf(4 + spt_no * 3), FileCulture)
                             Next
                     End Select
                 Next line

@@ -175,7 +175,7 @@ Usb_DeviceOpen_Exit:
     ''' </summary>
     Public Function CalcBcc(ByRef dt As String) As String
         Dim ii As Int16
-        Dim sum As Int16
+        Dim sum As Integer
 
         For ii = 2 To (Len(dt) - 1)
             sum += Asc(Mid(dt, ii, 1))

@@ -585,7 +585,7 @@ Module modDispMessage
 
         MsgTitleName = My.Resources.MSG_QUERY_COEFSRESET_NO_EXECUTE_TITLE
 
-        DispMessage_Query_AwCoefsReset_NoExecute = MsgBox(My.Resources.MSG_QUERY_COEFSRESET_NO_EXECUTE, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical, MsgTitleName)
+        DispMessage_Query_AwCoefsReset_NoExecute = MsgBox(My.Resources.MSG_QUERY_COEFSRESET_NO_EXECUTE, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, MsgTitleName)
     End Function
     ''' <summary>Application Exit dialog.</summary>
     ''' <returns>Dialog Button Selection</returns>

@@ -114,6 +114,8 @@ Module modGauss
                 End If
             End If
         Next
+        ' The last pivot is not reached by the loop above and is tested here.
+        If (System.Math.Abs(z(nnn + 1, nnn + 1)) < SmallOne) Then ie = 0
         If (ie = 1) Then
             'バックソルブ
             R(nnn + 1) = W(nnn + 1) / z(nnn + 1, nnn + 1)

@@ -6,6 +6,12 @@ Imports System.IO
 Imports System.Globalization
 
 Module modLogDataFile
+    ''' <summary>
+    ''' Numbers in a log file are written and read with "." as the decimal mark in every culture,
+    ''' so a comma is only ever a field separator.
+    ''' </summary>
+    Private ReadOnly FileCulture As CultureInfo = CultureInfo.InvariantCulture
+
     'ログファイル保存
     Public Sub Save_LogData(ByVal FileName As String, ByRef LogFileInfo As modUserType.LogFileInfo_t, ByRef LogData As modUserType.MeasureData_t())
         Dim i As Integer
@@ -43,23 +49,23 @@ Module modLogDataFile
 
         'ステャビリティー校正係数
         SW.WriteLine(My.Resources.TITLE_CELL_STABILITY_COEFS & "," & LogFileInfo.LogFileData.Stability_LineType.ToString() & _
-                     "," & LogFileInfo.LogFileData.Stability_Coefs(0).a.ToString("0.00000") & "," & LogFileInfo.LogFileData.Stability_Coefs(0).b.ToString("0.00000") & _
-                     "," & LogFileInfo.LogFileData.Stability_Coefs(1).a.ToString("0.00000") & "," & LogFileInfo.LogFileData.Stability_Coefs(1).b.ToString("0.00000") & _
-                     "," & LogFileInfo.LogFileData.Stability_Coefs(2).a.ToString("0.00000") & "," & LogFileInfo.LogFileData.Stability_Coefs(2).b.ToString("0.00000"))
+                     "," & LogFileInfo.LogFileData.Stability_Coefs(0).Aw.ToString("0.000", FileCulture) & "," & LogFileInfo.LogFileData.Stability_Coefs(0).a.ToString("0.00000", FileCulture) & "," & LogFileInfo.LogFileData.Stability_Coefs(0).b.ToString("0.00000", FileCulture) & _
+                     "," & LogFileInfo.LogFileData.Stability_Coefs(1).Aw.ToString("0.000", FileCulture) & "," & LogFileInfo.LogFileData.Stability_Coefs(1).a.ToString("0.00000", FileCulture) & "," & LogFileInfo.LogFileData.Stability_Coefs(1).b.ToString("0.00000", FileCulture) & _
+                     "," & LogFileInfo.LogFileData.Stability_Coefs(2).Aw.ToString("0.000", FileCulture) & "," & LogFileInfo.LogFileData.Stability_Coefs(2).a.ToString("0.00000", FileCulture) & "," & LogFileInfo.LogFileData.Stability_Coefs(2).b.ToString("0.00000", FileCulture))
 
         'クイック校正係数
         SW.WriteLine(My.Resources.TITLE_CELL_QUICK_COEFS & "," & LogFileInfo.LogFileData.Quick_LineType.ToString() & _
-                     "," & LogFileInfo.LogFileData.Quick_Coefs(0).a.ToString("0.00000") & "," & LogFileInfo.LogFileData.Quick_Coefs(0).b.ToString("0.00000") & _
-                     "," & LogFileInfo.LogFileData.Quick_Coefs(1).a.ToString("0.00000") & "," & LogFileInfo.LogFileData.Quick_Coefs(1).b.ToString("0.00000") & _
-                     "," & LogFileInfo.LogFileData.Quick_Coefs(2).a.ToString("0.00000") & "," & LogFileInfo.LogFileData.Quick_Coefs(2).b.ToString("0.00000"))
+                     "," & LogFileInfo.LogFileData.Quick_Coefs(0).Aw.ToString("0.000", FileCulture) & "," & LogFileInfo.LogFileData.Quick_Coefs(0).a.ToString("0.00000", FileCulture) & "," & LogFileInfo.LogFileData.Quick_Coefs(0).b.ToString("0.00000", FileCulture) & _
+                     "," & LogFileInfo.LogFileData.Quick_Coefs(1).Aw.ToString("0.000", FileCulture) & "," & LogFileInfo.LogFileData.Quick_Coefs(1).a.ToString("0.00000", FileCulture) & "," & LogFileInfo.LogFileData.Quick_Coefs(1).b.ToString("0.00000", FileCulture) & _
+                     "," & LogFileInfo.LogFileData.Quick_Coefs(2).Aw.ToString("0.000", FileCulture) & "," & LogFileInfo.LogFileData.Quick_Coefs(2).a.ToString("0.00000", FileCulture) & "," & LogFileInfo.LogFileData.Quick_Coefs(2).b.ToString("0.00000", FileCulture))
 
         '水分活性測定値
         If (LogFileInfo.LogFileData.AwDispDigit = 0) Then
             ' AwDispDigit 0 gives two decimals and any other value gives three. The data rows
             ' below always use three.
-            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString("0.00 "))
+            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString("0.00 ", FileCulture))
         Else
-            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString("0.000"))
+            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString("0.000", FileCulture))
         End If
 
         '測定モード
@@ -69,25 +75,25 @@ Module modLogDataFile
         SW.WriteLine(My.Resources.TITLE_JUDGE_TIME & "," & LogFileInfo.LogFileData.JudgeTime.ToString())
 
         '許容値aw
-        SW.WriteLine(My.Resources.TITLE_JUDGE_RANGE & "," & LogFileInfo.LogFileData.JudgeRange.ToString("0.0000"))
+        SW.WriteLine(My.Resources.TITLE_JUDGE_RANGE & "," & LogFileInfo.LogFileData.JudgeRange.ToString("0.0000", FileCulture))
 
         'データー記録間隔
         SW.WriteLine(My.Resources.TITLE_LOG_INTERVAL & "," & LogFileInfo.LogFileData.LogInterval.ToString())
 
         'セル内温度
-        SW.WriteLine(My.Resources.TITLE_CELL_TEMP_VALUE & "," & LogFileInfo.LogFileData.CellTemp.ToString("0.0"))
+        SW.WriteLine(My.Resources.TITLE_CELL_TEMP_VALUE & "," & LogFileInfo.LogFileData.CellTemp.ToString("0.0", FileCulture))
 
         'セル内テ゛ータ－測定内温度最小値
-        SW.WriteLine(My.Resources.TITLE_CELL_TEMP_MIN & "," & LogFileInfo.LogFileData.CellTemp_Min.ToString("0.0"))
+        SW.WriteLine(My.Resources.TITLE_CELL_TEMP_MIN & "," & LogFileInfo.LogFileData.CellTemp_Min.ToString("0.0", FileCulture))
 
         'セル内テ゛ータ－測定内温度最大値
-        SW.WriteLine(My.Resources.TITLE_CELL_TEMP_MAX & "," & LogFileInfo.LogFileData.CellTemp_Max.ToString("0.0"))
+        SW.WriteLine(My.Resources.TITLE_CELL_TEMP_MAX & "," & LogFileInfo.LogFileData.CellTemp_Max.ToString("0.0", FileCulture))
 
         '温度測定値
-        SW.WriteLine(My.Resources.TITLE_TEMP_VALUE & "," & LogFileInfo.LogFileData.Temp.ToString("0.0"))
+        SW.WriteLine(My.Resources.TITLE_TEMP_VALUE & "," & LogFileInfo.LogFileData.Temp.ToString("0.0", FileCulture))
 
         '湿度測定値
-        SW.WriteLine(My.Resources.TITLE_HUMI_VALUE & "," & LogFileInfo.LogFileData.Humi.ToString("0.0"))
+        SW.WriteLine(My.Resources.TITLE_HUMI_VALUE & "," & LogFileInfo.LogFileData.Humi.ToString("0.0", FileCulture))
 
         '校正係数警報
         SW.WriteLine(My.Resources.TITLE_CELL_COEFS_ALARM & "," & LogFileInfo.LogFileData.CellCoefs_Alarm.ToString())
@@ -99,7 +105,7 @@ Module modLogDataFile
         SW.WriteLine(My.Resources.TITLE_AW_DISP_DIGIT & "," & LogFileInfo.LogFileData.AwDispDigit.ToString())
 
         '応答時間補正値
-        SW.WriteLine(My.Resources.TITLE_RESPONSE_TIME_ADJ_VALUE & "," & LogFileInfo.LogFileData.ResponseTimeAdjValue.ToString("0.000"))
+        SW.WriteLine(My.Resources.TITLE_RESPONSE_TIME_ADJ_VALUE & "," & LogFileInfo.LogFileData.ResponseTimeAdjValue.ToString("0.000", FileCulture))
 
         ' A single measurement writes no count and no rows, and the loader then keeps LogDataCount
         ' at 1 from the measurement value line.
@@ -120,10 +126,10 @@ Module modLogDataFile
                 ' needs at least LogDataCount elements.
                 SW.WriteLine("{0},{1},{2},{3},{4}",
                       New Object() {i.ToString(),
-                      LogData(i - 1).CellAw.ToString("0.000"),
-                      LogData(i - 1).CellTemp.ToString("0.0"),
-                      LogData(i - 1).Temp.ToString("0.0"),
-                      LogData(i - 1).Humi.ToString("0.0")})
+                      LogData(i - 1).CellAw.ToString("0.000", FileCulture),
+                      LogData(i - 1).CellTemp.ToString("0.0", FileCulture),
+                      LogData(i - 1).Temp.ToString("0.0", FileCulture),
+                      LogData(i - 1).Humi.ToString("0.0", FileCulture)})
             Next
         End If
 
@@ -176,7 +182,7 @@ Module modLogDataFile
                             LogFileInfo.LogFileData.JudgeTime = CInt(DataCell(1))
                         Case "許容値aw", "Tolerance aw"
                             '許容aw
-                            LogFileInfo.LogFileData.JudgeRange = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.JudgeRange = Single.Parse(DataCell(1), FileCulture)
                         Case "測定日時", "Measurement Date & Time"
                             '測定日時
                             LogFileInfo.LogFileData.MeasureDateTime = Date.Parse(DataCell(1), mycul, System.Globalization.DateTimeStyles.AssumeLocal)
@@ -188,43 +194,43 @@ Module modLogDataFile
                             ' クイック校正係数 
                             ReDim LogFileInfo.LogFileData.Quick_Coefs(2)
                             LogFileInfo.LogFileData.Quick_LineType = CInt(DataCell(1))
-                            LogFileInfo.LogFileData.Quick_Coefs(0).Aw = CSng(DataCell(2))
-                            LogFileInfo.LogFileData.Quick_Coefs(0).a = CSng(DataCell(3))
-                            LogFileInfo.LogFileData.Quick_Coefs(0).b = CSng(DataCell(4))
-                            LogFileInfo.LogFileData.Quick_Coefs(1).Aw = CSng(DataCell(5))
-                            LogFileInfo.LogFileData.Quick_Coefs(1).a = CSng(DataCell(6))
-                            LogFileInfo.LogFileData.Quick_Coefs(1).b = CSng(DataCell(7))
+                            LogFileInfo.LogFileData.Quick_Coefs(0).Aw = Single.Parse(DataCell(2), FileCulture)
+                            LogFileInfo.LogFileData.Quick_Coefs(0).a = Single.Parse(DataCell(3), FileCulture)
+                            LogFileInfo.LogFileData.Quick_Coefs(0).b = Single.Parse(DataCell(4), FileCulture)
+                            LogFileInfo.LogFileData.Quick_Coefs(1).Aw = Single.Parse(DataCell(5), FileCulture)
+                            LogFileInfo.LogFileData.Quick_Coefs(1).a = Single.Parse(DataCell(6), FileCulture)
+                            LogFileInfo.LogFileData.Quick_Coefs(1).b = Single.Parse(DataCell(7), FileCulture)
                         Case "スタビリティモード校正係数", "Stability Mode Calibration Factor"
                             ' ステャビリティー校正係数 
                             ReDim LogFileInfo.LogFileData.Stability_Coefs(2)
                             LogFileInfo.LogFileData.Stability_LineType = CInt(DataCell(1))
-                            LogFileInfo.LogFileData.Stability_Coefs(0).Aw = CSng(DataCell(2))
-                            LogFileInfo.LogFileData.Stability_Coefs(0).a = CSng(DataCell(3))
-                            LogFileInfo.LogFileData.Stability_Coefs(0).b = CSng(DataCell(4))
-                            LogFileInfo.LogFileData.Stability_Coefs(1).Aw = CSng(DataCell(5))
-                            LogFileInfo.LogFileData.Stability_Coefs(1).a = CSng(DataCell(6))
-                            LogFileInfo.LogFileData.Stability_Coefs(1).b = CSng(DataCell(7))
+                            LogFileInfo.LogFileData.Stability_Coefs(0).Aw = Single.Parse(DataCell(2), FileCulture)
+                            LogFileInfo.LogFileData.Stability_Coefs(0).a = Single.Parse(DataCell(3), FileCulture)
+                            LogFileInfo.LogFileData.Stability_Coefs(0).b = Single.Parse(DataCell(4), FileCulture)
+                            LogFileInfo.LogFileData.Stability_Coefs(1).Aw = Single.Parse(DataCell(5), FileCulture)
+                            LogFileInfo.LogFileData.Stability_Coefs(1).a = Single.Parse(DataCell(6), FileCulture)
+                            LogFileInfo.LogFileData.Stability_Coefs(1).b = Single.Parse(DataCell(7), FileCulture)
                         Case "測定値", "Measurement Value"
                             '水分活性値
-                            LogFileInfo.LogFileData.CellAw = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.CellAw = Single.Parse(DataCell(1), FileCulture)
                             ' A later count line overrides this value, so the measurement value
                             ' line must come first, as Save_LogData writes it.
                             LogFileInfo.LogFileData.LogDataCount = 1
                         Case "セル内温度[℃]", "In-Cell Temp.[℃]"
                             'セル内温度
-                            LogFileInfo.LogFileData.CellTemp = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.CellTemp = Single.Parse(DataCell(1), FileCulture)
                         Case "セル内温度最小値[℃]", "Min. In-Cell Temp. [℃]"
                             'セル内テ゛ータ－測定内温度最小値
-                            LogFileInfo.LogFileData.CellTemp_Min = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.CellTemp_Min = Single.Parse(DataCell(1), FileCulture)
                         Case "セル内温度最大値[℃]", "Max. In-Cell Temp. [℃]"
                             'セル内テ゛ータ－測定内温度最大値
-                            LogFileInfo.LogFileData.CellTemp_Max = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.CellTemp_Max = Single.Parse(DataCell(1), FileCulture)
                         Case "温度[℃]", "Temp.[℃]"
                             '温度測定値
-                            LogFileInfo.LogFileData.Temp = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.Temp = Single.Parse(DataCell(1), FileCulture)
                         Case "湿度[%RH]", "Humidity [%RH]"
                             '湿度測定値
-                            LogFileInfo.LogFileData.Humi = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.Humi = Single.Parse(DataCell(1), FileCulture)
                         Case "校正係数警報", "Calibration Factor Alert"
                             '校正係数警報
                             LogFileInfo.LogFileData.CellCoefs_Alarm = CInt(DataCell(1))
@@ -251,7 +257,7 @@ Module modLogDataFile
 
                         Case "応答時間補正値", "Response Time Calibration Value"
                             '応答時間補正値
-                            LogFileInfo.LogFileData.ResponseTimeAdjValue = CSng(DataCell(1))
+                            LogFileInfo.LogFileData.ResponseTimeAdjValue = Single.Parse(DataCell(1), FileCulture)
 
                         Case Else
                             '測定データー
@@ -259,10 +265,10 @@ Module modLogDataFile
                                 'データがある場合
                                 If IsNumeric(DataCell(0)) Then
                                     MeasureData(k).MeasureDateTime = TimeWork
-                                    MeasureData(k).CellAw = CSng(DataCell(1))
-                                    MeasureData(k).CellTemp = CSng(DataCell(2))
-                                    MeasureData(k).Temp = CSng(DataCell(3))
-                                    MeasureData(k).Humi = CSng(DataCell(4))
+                                    MeasureData(k).CellAw = Single.Parse(DataCell(1), FileCulture)
+                                    MeasureData(k).CellTemp = Single.Parse(DataCell(2), FileCulture)
+                                    MeasureData(k).Temp = Single.Parse(DataCell(3), FileCulture)
+                                    MeasureData(k).Humi = Single.Parse(DataCell(4), FileCulture)
                                     k = k + 1
                                     ' Each row is stamped at the measurement time plus its
                                     ' position times the interval. A start of 10:00:00 with 30

@@ -37,6 +37,34 @@ Public Class CellManageTests
     End Sub
 
     <Fact>
+    Public Sub AReplyOrFileThatCannotBeReadLeavesNothingToSave()
+        Using meter As New MeterFile()
+            meter("comment") = "Lab,A"
+            Dim bad = Path.Combine(Ui.Folder, "bad.awcell")
+            File.WriteAllText(bad, "something else" & vbCrLf)
+            Ui.Run(Sub()
+                       Using main = MeterFile.ShowMain(), screen = OpenCell()
+                           screen.BtnCellLoad.PerformClick()
+                           Assert.Equal({My.Resources.MSG_ERROR_DEVICEINFO_TITLE}, Titles.ToArray())
+                           Assert.True(screen.BtnCellLoad.Enabled)
+                           Assert.False(screen.BtnCellSave.Enabled)
+                           meter("comment") = "Lab A"
+                           screen.BtnCellLoad.PerformClick()
+                           Assert.True(screen.BtnCellSave.Enabled)
+                           Dim part = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(screen.DlgFileLoad)
+                           OnDialog = Sub(f)
+                                          CType(part("fileNameComboBox"), ComboBox).Text = bad
+                                          CType(part("openSaveButton"), Button).PerformClick()
+                                      End Sub
+                           screen.BtnFileLoad.PerformClick()
+                           Assert.Equal(My.Resources.MSG_ERROR_CELL_DATAFILE_TITLE, Titles.Last())
+                           Assert.False(screen.BtnCellSave.Enabled OrElse screen.BtnFileSave.Enabled)
+                       End Using
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub InitialiseResetsTheTickedParts()
         Using meter As New MeterFile()
             Ui.Run(Sub()
@@ -65,8 +93,10 @@ Public Class CellManageTests
         Dim file = Path.Combine(Ui.Folder, "cell.awcell")
         Dim loaded As New UserCellData_t
         Ui.Run(Sub()
-                   Assert.Equal(0, UserCellData_FileSave(file, cell))
-                   Assert.Equal(0, UserCellData_FileLoad(file, loaded))
+                   WithCommaDecimals(Sub()
+                                         Assert.Equal(0, UserCellData_FileSave(file, cell))
+                                         Assert.Equal(0, UserCellData_FileLoad(file, loaded))
+                                     End Sub)
                    IO.File.WriteAllText(file, "something else" & vbCrLf)
                    Assert.Equal(-1, UserCellData_FileLoad(file, New UserCellData_t))
                    Assert.Equal({My.Resources.MSG_ERROR_CELL_DATAFILE_TITLE}, Titles.ToArray())

@@ -7,6 +7,16 @@ Public Class CommRulesTests
     Public Sub BccIsTheTwosComplementOfTheFramedCharacters()
         Assert.Equal("7D", CalcBcc(CHR_STX & "AB" & CHR_ETX))
         Assert.Equal("00", CalcBcc(CHR_STX & CHR_ETX))
+        ' 300 times "z" (122) sums to 36600, past what 16 bits hold; its check byte is 08.
+        Assert.Equal("08", CalcBcc(CHR_STX & New String("z"c, 300) & CHR_ETX))
+    End Sub
+
+    <Fact>
+    Public Sub AFitThroughPointsOfOneXIsRefused()
+        Dim coefs(1) As Single
+        Assert.False(Gauss(coefs, 3, 1, {0, 0.5, 0.5, 0.5}, {0R, 1, 2, 3}))
+        Assert.True(Gauss(coefs, 3, 1, {0, 0.2, 0.5, 0.8}, {0R, 1, 2, 3}))
+        Assert.Equal({10 / 3.0F, 1 / 3.0F}, coefs, New ToleranceComparer(0.0001F))
     End Sub
 
     <Fact>
@@ -61,16 +71,20 @@ Public Class CommRulesTests
         LogFileInfo.Comment = {"first line", "second"}
         Dim saved = LogFileInfo
         Dim records = MeasureData.ToArray()
-        Save_LogData(file, LogFileInfo, MeasureData)
-        LogFileInfo = Nothing
-        MeasureData = Nothing
-        Assert.Equal(0, Get_LogData(file))
+        WithCommaDecimals(Sub()
+                              Save_LogData(file, LogFileInfo, MeasureData)
+                              LogFileInfo = Nothing
+                              MeasureData = Nothing
+                              Assert.Equal(0, Get_LogData(file))
+                          End Sub)
         Assert.Equal(saved.Person, LogFileInfo.Person)
         Assert.Equal(saved.Comment, LogFileInfo.Comment)
         Assert.Equal(saved.LogFileData.MeasureDateTime, LogFileInfo.LogFileData.MeasureDateTime)
         Assert.Equal(saved.LogFileData.SerialNo, LogFileInfo.LogFileData.SerialNo)
         Assert.Equal(saved.LogFileData.JudgeRange, LogFileInfo.LogFileData.JudgeRange)
         Assert.Equal(0.013F, LogFileInfo.LogFileData.ResponseTimeAdjValue)
+        Assert.Equal(saved.LogFileData.Quick_Coefs, LogFileInfo.LogFileData.Quick_Coefs)
+        Assert.Equal(saved.LogFileData.Stability_Coefs, LogFileInfo.LogFileData.Stability_Coefs)
         Assert.Equal(records, MeasureData)
     End Sub
 

@@ -43,13 +43,20 @@ Public Class MakerSetupTests
     <Fact>
     Public Sub QuickAdjustmentSendsOneLinePerSegment()
         Using meter As New MeterFile()
+            Dim sent As String = Nothing
             Ui.Run(Sub()
                        Using main = MeterFile.ShowMain(), screen = OpenMaker()
                            SetQuickPoints(screen, {"0.200", "0.010"}, {"0.500", "0.040"}, {"0.800", "0.040"})
                            screen.BtnAwAdjust_QuickModeSet.PerformClick()
+                           sent = meter("quick_table")
+                           ' An empty box counts as 0, as the points read from it do.
+                           screen.GrpAwAdjust_QuickMode.Controls("TxtAwAdjust_QuickMode_Adj1").Text = ""
+                           screen.BtnAwAdjust_QuickModeSet.PerformClick()
                        End Using
                    End Sub)
-            Dim table = meter("quick_table").Split(","c).Select(Function(v) Single.Parse(v, Globalization.CultureInfo.InvariantCulture)).ToArray()
+            Assert.Equal("0", GetSetting(APP_NAME, "MakerSetup", "QuickMode_Adjust_0"))
+            Assert.StartsWith("0.5,0.13333", meter("quick_table"))
+            Dim table = sent.Split(","c).Select(Function(v) Single.Parse(v, Globalization.CultureInfo.InvariantCulture)).ToArray()
             Assert.Equal({0.5F, 0.1F, -0.01F, 1, 0, 0.04F, 1, 0, 0.04F, 1, 0, 0.04F, 1, 0, 0.04F}, table, New ToleranceComparer(0.00001F))
             Assert.Equal("1", meter("quick_table_type"))
             Assert.Equal("0.8", GetSetting(APP_NAME, "MakerSetup", "QuickMode_Aw_2"))

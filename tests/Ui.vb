@@ -65,6 +65,20 @@ Friend Module Ui
         Return watcher
     End Function
 
+    ''' <summary>Runs body under a culture whose decimal mark is a comma, as regional settings can make it.</summary>
+    Public Sub WithCommaDecimals(body As Action)
+        Dim before = Thread.CurrentThread.CurrentCulture
+        Dim comma = CType(Globalization.CultureInfo.GetCultureInfo("en-US").Clone(), Globalization.CultureInfo)
+        comma.NumberFormat.NumberDecimalSeparator = ","
+        comma.NumberFormat.NumberGroupSeparator = "."
+        Thread.CurrentThread.CurrentCulture = comma
+        Try
+            body()
+        Finally
+            Thread.CurrentThread.CurrentCulture = before
+        End Try
+    End Sub
+
     ''' <summary>Runs body on the UI thread, answering message boxes with answers in turn.</summary>
     Public Sub Run(body As Action, ParamArray answers() As DialogResult)
         Dim failure As Exception = Nothing
