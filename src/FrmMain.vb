@@ -842,11 +842,6 @@ Public Class FrmMain
             ' 機器情報画面表示（基本情報のみ）
             Call Disp_DeviceInfo()
 
-            If DeviceInfo.LogFileCount > 0 Then
-                BtnLogErase.Enabled = True
-
-            End If
-
         End If
 
         PnlMessage.Visible = False

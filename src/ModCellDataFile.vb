@@ -4,12 +4,6 @@ Imports System.IO
 
 Module ModCellDataFile
     ''' <summary>
-    ''' Numbers in these files are written and read with "." as the decimal mark in every culture,
-    ''' so a comma is only ever a field separator.
-    ''' </summary>
-    Private ReadOnly FileCulture As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
-
-    ''' <summary>
     ''' Overwrites the file at FullPath with one "label,value" line per field. Each TITLE_* resource
     ''' must equal one of the labels UserCellData_FileLoad matches, or that line is skipped on load.
     ''' Returns 0 on success and 1 on any exception.

@@ -7,10 +7,10 @@ Imports System.Globalization
 
 Module modLogDataFile
     ''' <summary>
-    ''' Numbers in a log file are written and read with "." as the decimal mark in every culture,
-    ''' so a comma is only ever a field separator.
+    ''' Numbers in log, cell and maker files are written and read with "." as the decimal mark in
+    ''' every culture, so a comma is only ever a field separator.
     ''' </summary>
-    Private ReadOnly FileCulture As CultureInfo = CultureInfo.InvariantCulture
+    Friend ReadOnly FileCulture As CultureInfo = CultureInfo.InvariantCulture
 
     'ログファイル保存
     Public Sub Save_LogData(ByVal FileName As String, ByRef LogFileInfo As modUserType.LogFileInfo_t, ByRef LogData As modUserType.MeasureData_t())
