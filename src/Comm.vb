@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Imports FTD2XX
+Imports CALRORIX.FTD2XX
 
 ''' <summary>
 ''' Framing, sending and polled receiving for the instrument over the FTDI device. The buffers and

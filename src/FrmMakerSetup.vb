@@ -1,14 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Imports CALRORIX.modGlobal
-Imports CALRORIX.modIO
-Imports CALRORIX.modIniFile
-Imports CALRORIX.modBufType
 Imports CALRORIX.modUserType
-Imports CALRORIX.modGeneralSub
-Imports CALRORIX.modUsb
-Imports CALRORIX.modIniFile.IniSection
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FrmMakerSetup

@@ -1,5 +1,5 @@
 Imports System.Collections.Generic
-''' <summary>Job 14: Aw calibration against the meter stand-in.</summary>
+''' <summary>Aw calibration against the meter stand-in.</summary>
 Public Class AwCalTests
 
     ''' <summary>Opens the calibration screen after Get info, as Calibrate > Aw does.</summary>

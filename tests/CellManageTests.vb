@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Job 16: cell management against the meter stand-in, and its cell data files.</summary>
+''' <summary>Cell management against the meter stand-in, and its cell data files.</summary>
 Public Class CellManageTests
 
     Private Shared Function OpenCell() As FrmCellManage

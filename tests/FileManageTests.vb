@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Job 13: the file management screen lists, shows and deletes the saved logs.</summary>
+''' <summary>The file management screen lists, shows and deletes the saved logs.</summary>
 Public Class FileManageTests
 
     Private Shared Sub SaveLog(name As String, mode As Integer)

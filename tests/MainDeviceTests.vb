@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Jobs 4 to 12: the main window's device jobs against the meter stand-in.</summary>
+''' <summary>The main window's device jobs against the meter stand-in.</summary>
 Public Class MainDeviceTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Job 17: the maker setup screen against the meter stand-in, and its maker files.</summary>
+''' <summary>The maker setup screen against the meter stand-in, and its maker files.</summary>
 Public Class MakerSetupTests
 
     Private Shared Function OpenMaker() As FrmMakerSetup

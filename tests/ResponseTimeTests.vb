@@ -1,5 +1,5 @@
 Imports System.Collections.Generic
-''' <summary>Job 15: response-time calibration follows the cell's run on the meter stand-in.</summary>
+''' <summary>Response-time calibration follows the cell's run on the meter stand-in.</summary>
 Public Class ResponseTimeTests
 
     ''' <summary>Starts the cell's run on the meter shortly, for a length in minutes.</summary>

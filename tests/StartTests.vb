@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Job 1: the main window opens with its settings, building them on a first run.</summary>
+''' <summary>The main window opens with its settings, building them on a first run.</summary>
 Public Class StartTests
 
     <Fact>

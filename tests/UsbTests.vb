@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Collections.Generic
 
-''' <summary>Jobs 2 and 3: the USB list, through UsbModule's device count and description, and the About box.</summary>
+''' <summary>The USB list, through UsbModule's device count and description, and the About box.</summary>
 Public Class UsbTests
 
     <Fact>
