@@ -33,7 +33,7 @@ Friend Class ClsUsb
         Else
             FT_Result = FT_OpenByIndex(Index, myHandle)     '第二引数にデバイスハンドルを返してくれる
             ' Only a zero (OK) result marks the device open; any driver error leaves it closed.
-            If FT_Result = 0 Then
+            If FT_Result = FT_RESULT_t.FT_OK Then
                 myDeviceOpenFlag = True
             Else
                 myDeviceOpenFlag = False
@@ -49,7 +49,7 @@ Friend Class ClsUsb
             FT_Result = CType(-1, FT_RESULT_t)
         Else
             FT_Result = FT_OpenBySerialNumber(strSerialNo, FT_OPEN_BY_SERIAL_NUMBER, myHandle)
-            If FT_Result = 0 Then
+            If FT_Result = FT_RESULT_t.FT_OK Then
                 myDeviceOpenFlag = True
             Else
                 myDeviceOpenFlag = False
@@ -67,7 +67,7 @@ Friend Class ClsUsb
             FT_Result = CType(-1, FT_RESULT_t)
         Else
             FT_Result = FT_OpenByDescription(strDescription, FT_OPEN_BY_DESCRIPTION, myHandle)
-            If FT_Result = 0 Then
+            If FT_Result = FT_RESULT_t.FT_OK Then
                 myDeviceOpenFlag = True
             Else
                 myDeviceOpenFlag = False
@@ -94,7 +94,7 @@ Friend Class ClsUsb
             ' Data characteristics are set only after the baud rate succeeds; the first failing
             ' status is returned.
             FT_Result = FT_SetBaudRate(myHandle, baud)     'Set the baud rate.
-            If FT_Result = 0 Then
+            If FT_Result = FT_RESULT_t.FT_OK Then
                 FT_Result = FT_SetDataCharacteristics(myHandle, databits, stopbits, parity)    'Set character specifications.
             End If
         End If

@@ -34,7 +34,7 @@ Friend Module Comm
         Dim RetVal As FT_RESULT_t
 
         ' USBデバイスの検索
-        myUsbDeviceCount = CInt(Usb_GetDeviceCount())
+        myUsbDeviceCount = Usb_GetDeviceCount()
         ' With no device present, nothing is opened and FT_IO_ERROR is returned after the message
         ' is shown.
         If myUsbDeviceCount = 0 Then
@@ -45,7 +45,7 @@ Friend Module Comm
         End If
 
         ' USBデバイスのオープン
-        RetVal = CType(Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01"), FT_RESULT_t)
+        RetVal = CType(Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME), FT_RESULT_t)
         If RetVal <> FT_RESULT_t.FT_OK Then
             Call DispMessage_Error_UsbDeviceNone()
         Else
@@ -70,12 +70,12 @@ Friend Module Comm
 
         ' Send RID: (ID Request )
         RetVal = Send_RID()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
             ' Any failure from GetReceiveData, including cancel and I/O error, is reported here as
             ' COMM_RES_TIMEOUT, and rdt is empty in that case.
-            If RetVal = 0 Then
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 ' The response code is the single character right after STX, at index 1 of the
                 ' frame. It must be a digit, otherwise CInt throws. Every Comm_ function parses
                 ' its reply the same way.
@@ -83,7 +83,7 @@ Friend Module Comm
             Else
                 Comm_RID = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -98,15 +98,15 @@ Friend Module Comm
 
         ' Send RLF: No. (Load File)
         RetVal = Send_RLF(Index)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RLF = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RLF = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -121,15 +121,15 @@ Friend Module Comm
 
         ' Send ELF: (Erase File)
         RetVal = Send_ELF()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 10000)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_LOG_ERASE_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_ELF = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_ELF = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -144,15 +144,15 @@ Friend Module Comm
 
         ' Send RLG: No. (Load Log)
         RetVal = Send_RLG(LogFileNo)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 3000)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_LOG_DATA_RECEIVE_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RLG = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RLG = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -167,15 +167,15 @@ Friend Module Comm
 
         ' Send RCL: (Read Clock)
         RetVal = Send_RCL()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RCL = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RCL = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -190,15 +190,15 @@ Friend Module Comm
 
         ' Send WCL: 計測器のRTCに現在時刻を書き込む
         RetVal = Send_WCL()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
             RetVal = GetReceiveData(rdt, 10000)
-            If RetVal = 0 Then
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCL = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCL = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -213,15 +213,15 @@ Friend Module Comm
 
         ' Send HCI: (Hidden Command Invoke)
         RetVal = Send_HCI(mode)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_HCI = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_HCI = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -236,15 +236,15 @@ Friend Module Comm
 
         ' Send RMH: (Read Machine Hour)
         RetVal = Send_RMH(mode)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RMH = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RMH = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -284,15 +284,15 @@ Friend Module Comm
 
         ' Send WHC:0 (Write Hidden Command Data Serial)
         RetVal = Send_WHC0(setdt)      ' No.100 4/5  2021.12.08 INSERT
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WHC0 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WHC0 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -307,15 +307,15 @@ Friend Module Comm
 
         ' Send WHC:1 (Write Hidden Command Data Coefs)
         RetVal = Send_WHC1(setdt, coefs)     ' No.100 4/5  2021.12.08 INSERT
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WHC1 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WHC1 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -330,15 +330,15 @@ Friend Module Comm
 
         ' Send WHC:2 (Write Hidden Command Data Comment)
         RetVal = Send_WHC2(comment, name)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WHC2 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WHC2 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -353,15 +353,15 @@ Friend Module Comm
 
         ' Send WHC:3 (Write Hidden Command Data Std Aw)
         RetVal = Send_WHC3(setdt)      ' No.100 4/5  2021.12.08 INSERT
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WHC3 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WHC3 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -376,15 +376,15 @@ Friend Module Comm
 
         ' Send WMM: Mode, Time, Range, Interval (Write Measure Mode)
         RetVal = Send_WMM(mode, time, range, interval)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WMM = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WMM = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -399,15 +399,15 @@ Friend Module Comm
 
         ' Send WCA: Ext. Channel A
         RetVal = Send_WCA(min, max)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCA = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCA = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -422,15 +422,15 @@ Friend Module Comm
 
         ' Send WCT: Temperature Channel
         RetVal = Send_WCT(range)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCT = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCT = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -445,15 +445,15 @@ Friend Module Comm
 
         ' Send RNA: (Read Normal Analyze)
         RetVal = Send_RNA()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RNA = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RNA = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -468,15 +468,15 @@ Friend Module Comm
 
         ' Send WNA: (Write Normal Analyze)
         RetVal = Send_WNA(type, coefs)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WNA = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WNA = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -491,15 +491,15 @@ Friend Module Comm
 
         ' Send RTA: (Read Trim Analyze)
         RetVal = Send_RTA()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RTA = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RTA = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -514,15 +514,15 @@ Friend Module Comm
 
         ' Send WTA: (Write Trim Analyze)
         RetVal = Send_WTA(CInt(type), coefs)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WTA = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WTA = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -537,15 +537,15 @@ Friend Module Comm
 
         ' Send RCS: (Read Calibration Stability)
         RetVal = Send_RCS()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RCS = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RCS = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -560,15 +560,15 @@ Friend Module Comm
 
         ' Send RMM: Mode (Read Measure Mode)
         RetVal = Send_RMM(mode)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RMM = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RMM = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -583,15 +583,15 @@ Friend Module Comm
 
         ' Send RCD: (Read Cell Data)
         RetVal = Send_RCD()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RCD = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RCD = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -637,15 +637,15 @@ Friend Module Comm
 
         ' Send WCD:0 (Write Cell Data Serial)
         RetVal = Send_WCD0(celldata)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCD0 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCD0 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -660,15 +660,15 @@ Friend Module Comm
 
         ' Send WCD:1 (Write Cell Data Quick Coefs)
         RetVal = Send_WCD1(celldata)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCD1 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCD1 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -683,15 +683,15 @@ Friend Module Comm
 
         ' Send WCD:2 (Write Cell Data Stability Coefs)
         RetVal = Send_WCD2(celldata)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCD2 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCD2 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -706,15 +706,15 @@ Friend Module Comm
 
         ' Send WCD:3 (Write Cell Data Comment, Name)
         RetVal = Send_WCD3(celldata)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCD3 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCD3 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -729,15 +729,15 @@ Friend Module Comm
 
         ' Send WCD:4 (Write Cell Data Quick Std Aw, Stability Std Aw)
         RetVal = Send_WCD4(celldata)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WCD4 = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WCD4 = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -752,15 +752,15 @@ Friend Module Comm
 
         ' Send WRA: (Write Responce Time Adjust)
         RetVal = Send_WRA(value)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WRA = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WRA = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -775,15 +775,15 @@ Friend Module Comm
 
         ' Send RAF: (Read Aw Display Digit)
         RetVal = Send_RAF()
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_RAF = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_RAF = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -798,15 +798,15 @@ Friend Module Comm
 
         ' Send WAF: (Write Aw Display Digit)
         RetVal = Send_WAF(digit)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_WAF = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_WAF = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -821,15 +821,15 @@ Friend Module Comm
 
         ' Send SCI: Q, S, Adjust
         RetVal = Send_SCI(q_span, s_span, adj)
-        If RetVal = 0 Then
+        If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
-            RetVal = GetReceiveData(rdt, 500)
-            If RetVal = 0 Then
+            RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
+            If RetVal = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 Comm_SCI = CType(CInt(rdt.Substring(1, 1)), EnumCOMM_RESPONSE)
             Else
                 Comm_SCI = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
             End If
-        ElseIf RetVal = 4 Then
+        ElseIf RetVal = FT_RESULT_t.FT_IO_ERROR Then
             Return EnumCOMM_RESPONSE.COMM_RES_IO_ERROR
         Else
             Return EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -914,7 +914,7 @@ Friend Module Comm
         SendStr = "WHC:"
 
         ' Mode, Serial
-        SendStr = SendStr & String.Format("{0},{1},{2}", mode.ToString(), serial.ToString("000000"), line_type.ToString())
+        SendStr = SendStr & String.Format("{0},{1},{2}", mode.ToString(), serial.ToString(SERIAL_NO_FORMAT), line_type.ToString())
 
         ' CoefsA, CoefsBh, CoefsBl
         For i = 1 To 2
@@ -943,7 +943,7 @@ Friend Module Comm
         SendStr = "WHC:0"
 
         ' Serial
-        SendStr = SendStr & String.Format(",{0}", setdt.SerialNo.ToString("000000"))
+        SendStr = SendStr & String.Format(",{0}", setdt.SerialNo.ToString(SERIAL_NO_FORMAT))
 
         Return SendCommand(SendStr)
 
@@ -1129,7 +1129,7 @@ Friend Module Comm
     Public Function Send_WCD0(ByVal celldata As UserCellData_t) As Integer
         Dim SendStr As String
 
-        SendStr = String.Format("WCD:0,{0}", celldata.SerialNo.ToString("000000"))
+        SendStr = String.Format("WCD:0,{0}", celldata.SerialNo.ToString(SERIAL_NO_FORMAT))
 
         Return SendCommand(SendStr)
 
@@ -1384,7 +1384,7 @@ Friend Module Comm
             ' A receive error during a cancel is reported as COMM_RES_CANCEL through the normal
             ' exit path. Any other receive error returns COMM_RES_IO_ERROR straight away with rdt
             ' empty.
-            If stat <> 0 Then
+            If stat <> FT_RESULT_t.FT_OK Then
                 If CommCancelFlag = True Then
                     Exit Do
                 Else

@@ -655,7 +655,7 @@ Public Class FrmCal_Aw
         ' Controls stay disabled while the retry loop pumps messages, so no second command can
         ' start in the meantime.
         Button_Disable()
-        If Comm_DeviceCheck() = 0 Then
+        If Comm_DeviceCheck() = EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             RetryCount = 0
             loopmode = -1
             Do
@@ -686,7 +686,7 @@ Public Class FrmCal_Aw
 
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         RetryCount += 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             Call DispMessage_Error_CommTimeout()
                             loopmode = 0        'Exit loop and return Failure
                         End If
@@ -819,7 +819,7 @@ Public Class FrmCal_Aw
         Dim response As String
         Dim loopmode As Integer
 
-        If Comm_DeviceCheck() <> 0 Then
+        If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             loopmode = 0
         Else
             RetryCount = 0
@@ -846,7 +846,7 @@ Public Class FrmCal_Aw
                         Call MyDispMessage(EnumMSGID.MSGID_ERROR_HUMI_COEFS)
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         RetryCount += 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             loopmode = 0        ' Exit loop and return Failure
                             Call DispMessage_Error_NoResponse()
                         End If
@@ -1004,7 +1004,7 @@ Public Class FrmCal_Aw
         Dim response As String
         Dim loopmode As Integer
 
-        If Comm_DeviceCheck() = 0 Then
+        If Comm_DeviceCheck() = EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             RetryCount = 0
             loopmode = -1
             Do
@@ -1022,7 +1022,7 @@ Public Class FrmCal_Aw
                         loopmode = 0        'Exit loop and return Failure
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         RetryCount += 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             loopmode = 0        'Exit loop and return Failure
                             Call DispMessage_Error_CommTimeout()
                         End If
@@ -1098,7 +1098,7 @@ Public Class FrmCal_Aw
 
         Call Button_Disable_Start()
 
-        If Comm_DeviceCheck() = 0 Then
+        If Comm_DeviceCheck() = EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
 
             Set_Prgbar()
             BtnStartStop.Text = My.Resources.STR_STOP_BTN
@@ -1180,7 +1180,7 @@ Public Class FrmCal_Aw
                         Select Case ret_code
                             Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                                 RetryCount += 1
-                                If RetryCount >= 3 Then
+                                If RetryCount >= RETRY_MAX Then
                                     Exit Do
                                 End If
 
@@ -1401,7 +1401,7 @@ FREXIT:
         CalResult_Clear()
         CalResult_Add(My.Resources.TITLE_CALIB_DATE & "," & DateTimePicker.Text)
         CalResult_Add(My.Resources.TITLE_OPERATOR_NAME & "," & CboOperatorName.Text)
-        CalResult_Add(My.Resources.TITLE_SERIAL_NO & "," & UdSerialNo.Value.ToString("000000"))
+        CalResult_Add(My.Resources.TITLE_SERIAL_NO & "," & UdSerialNo.Value.ToString(SERIAL_NO_FORMAT))
         CalResult_Add(My.Resources.TITLE_COMMENT & "," & TxtComment.Text)
         CalResult_Add("")           ' Add to end of the line
     End Sub
@@ -1431,7 +1431,7 @@ FREXIT:
         ' Operator name and comment are quoted in the CSV so commas in them stay in one field. The
         ' on-screen result is not quoted.
         FileSave_Add(My.Resources.TITLE_OPERATOR_NAME & ",""" & CboOperatorName.Text & """")
-        FileSave_Add(My.Resources.TITLE_SERIAL_NO & "," & UdSerialNo.Value.ToString("000000"))
+        FileSave_Add(My.Resources.TITLE_SERIAL_NO & "," & UdSerialNo.Value.ToString(SERIAL_NO_FORMAT))
         FileSave_Add(My.Resources.TITLE_COMMENT & ",""" & TxtComment.Text & """")
         FileSave_Add("")           ' Add to end of the line
     End Sub
@@ -1449,7 +1449,7 @@ FREXIT:
             .AddExtension = True
             .Filter = My.Resources.CSV_FILE_FILTER
             .FilterIndex = 1
-            .InitialDirectory = "C:\VELVADOR-TORRAREL\Data"
+            .InitialDirectory = DATA_SAVE_FOLDER
             .FileName = InitFileName
             .Title = My.Resources.CSV_FILE_SAVE_TITLE
             Select Case .ShowDialog()               ' File path decision

@@ -38,8 +38,8 @@ Public Class FrmCellManage
 
         With DlgFileLoad
             .InitialDirectory = DATA_SAVE_FOLDER
-            .DefaultExt = ".awcell"
-            .FileName = "*.awcell"
+            .DefaultExt = USER_CELL_DATA_FILE_EXT
+            .FileName = "*" & USER_CELL_DATA_FILE_EXT
             .Filter = My.Resources.USER_CELL_DATA_FILE_FILTER '読込ファイルフィルタ
             .AddExtension = True '拡張子付加
             .CheckFileExists = True '存在チェック
@@ -79,7 +79,7 @@ Public Class FrmCellManage
     ''' <param name="e"></param>
     Private Sub BtnFileSave_Click(sender As Object, e As EventArgs) Handles BtnFileSave.Click
 
-        Dim FileName As String = "*.awcell"
+        Dim FileName As String = "*" & USER_CELL_DATA_FILE_EXT
         Dim dlgresult As DialogResult
 
         With DlgFileSave
@@ -148,9 +148,9 @@ Public Class FrmCellManage
         'USBチェック
         nCommDevice = Comm_DeviceCheck()
 
-        ' The body runs only when Comm_DeviceCheck returns 0, and Exit Do below ends it after one
-        ' pass, so this works as a single If.
-        Do While nCommDevice = 0
+        ' The body runs only when Comm_DeviceCheck returns DEVICE_CHECK_OK, and Exit Do below ends
+        ' it after one pass, so this works as a single If.
+        Do While nCommDevice = EnumDEVICE_CHECK.DEVICE_CHECK_OK
             '受感部データ初期化（表示項目を空欄にする）
             Call CellData_Init()
 
@@ -265,7 +265,7 @@ Public Class FrmCellManage
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT    '応答なし リトライ
                         RetryCount += 1
                         ' Three timeouts mean three sends in total before the timeout message.
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             'タイムアウトエラーメッセージ表示
                             Call DispMessage_Error_CommTimeout()
                             'DONE
@@ -304,7 +304,7 @@ Public Class FrmCellManage
         'USBチェック
         nCommDevice = Comm_DeviceCheck()
 
-        Do While nCommDevice = 0
+        Do While nCommDevice = EnumDEVICE_CHECK.DEVICE_CHECK_OK
 
             RetryCount = 0
 
@@ -343,7 +343,7 @@ Public Class FrmCellManage
 
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT    '応答なし リトライ
                         RetryCount += 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             'タイムアウトエラーメッセージ表示
                             Call DispMessage_Error_CommTimeout()
                             'DONE
@@ -409,7 +409,7 @@ Public Class FrmCellManage
         'USBチェック
         nCommDevice = Comm_DeviceCheck()
 
-        Do While nCommDevice = 0
+        Do While nCommDevice = EnumDEVICE_CHECK.DEVICE_CHECK_OK
             RetryCount = 0
             result = STATE_CONTINUE
             Do
@@ -447,7 +447,7 @@ Public Class FrmCellManage
 
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT    '応答なし リトライ
                         RetryCount += 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             'タイムアウトエラーメッセージ表示
                             Call DispMessage_Error_CommTimeout()
                             'DONE

@@ -102,14 +102,14 @@ Public Class FrmFilemanage
         '***** 測定日時 *****
         LblMeasureDateTime.Text = .LogFileData.MeasureDateTime.ToString(My.Resources.LOGFILE_DATETIME_FORMAT)
         '***** シリアル番号 *****
-        LblSerialNo.Text = .LogFileData.SerialNo.ToString("000000")
+        LblSerialNo.Text = .LogFileData.SerialNo.ToString(SERIAL_NO_FORMAT)
         '***** 測定値 *****
         If LogFileInfo.LogFileData.AwDispDigit = 0 Then
           ' Two decimals plus a trailing space keeps the same width as the three-decimal form. For
           ' example, 0.853 shows as "0.85 " rather than "0.853".
-          LblMeasureValue.Text = .LogFileData.CellAw.ToString("0.00 ")
+          LblMeasureValue.Text = .LogFileData.CellAw.ToString(AW_FORMAT_2DIGIT)
         Else
-          LblMeasureValue.Text = .LogFileData.CellAw.ToString("0.000")
+          LblMeasureValue.Text = .LogFileData.CellAw.ToString(AW_FORMAT_3DIGIT)
         End If
 
         '***** 測定者 *****
@@ -205,7 +205,7 @@ Public Class FrmFilemanage
 
     ' An empty folder gives an empty array. UBound is then -1, so FileName is empty and the loop
     ' never runs. A missing folder raises DirectoryNotFoundException out of this method.
-    FileList = Directory.GetFiles("C:\VELVADOR-TORRAREL\Data", "*.csv")
+    FileList = Directory.GetFiles(DATA_SAVE_FOLDER, "*" & DATA_FILE_EXT)
     ReDim FileName(UBound(FileList))
     For i = 0 To UBound(FileList)
       FileName(i) = Path.GetFileName(FileList(i))
@@ -347,7 +347,7 @@ Public Class FrmFilemanage
     '***** シリアル番号 *****
     y = y + prtFont.GetHeight(e.Graphics)
     ' The serial is zero-padded to six digits, e.g. 1234 prints as "001234", matching the screen.
-    prt_str = My.Resources.PRINT_TITLE_SERIAL_NO & LogFileInfo.LogFileData.SerialNo.ToString("000000")
+    prt_str = My.Resources.PRINT_TITLE_SERIAL_NO & LogFileInfo.LogFileData.SerialNo.ToString(SERIAL_NO_FORMAT)
     e.Graphics.DrawString(prt_str, prtFont, Brushes.Black, x, y)
 
     '***** 測定モード *****
@@ -379,9 +379,9 @@ Public Class FrmFilemanage
     y = y + prtFont.GetHeight(e.Graphics)
     If LogFileInfo.LogFileData.AwDispDigit = 0 Then
       ' The digit setting matches the screen, e.g. 0.853 prints as "0.85 aw" or "0.853aw".
-      prt_str = My.Resources.PRINT_TITLE_MEASURE_VALUE & LogFileInfo.LogFileData.CellAw.ToString("0.00 ") & "aw"
+      prt_str = My.Resources.PRINT_TITLE_MEASURE_VALUE & LogFileInfo.LogFileData.CellAw.ToString(AW_FORMAT_2DIGIT) & "aw"
     Else
-      prt_str = My.Resources.PRINT_TITLE_MEASURE_VALUE & LogFileInfo.LogFileData.CellAw.ToString("0.000") & "aw"
+      prt_str = My.Resources.PRINT_TITLE_MEASURE_VALUE & LogFileInfo.LogFileData.CellAw.ToString(AW_FORMAT_3DIGIT) & "aw"
     End If
     e.Graphics.DrawString(prt_str, prtFont, Brushes.Black, x, y)
 

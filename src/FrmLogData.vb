@@ -28,15 +28,15 @@ Public Class FrmLogData
             TxtMeasureDateTime.Text = .LogFileData.MeasureDateTime.ToString(My.Resources.LOGFILE_DATETIME_FORMAT)
 
             ' シリアルNo
-            TxtSerialNo.Text = .LogFileData.SerialNo.ToString("000000")
+            TxtSerialNo.Text = .LogFileData.SerialNo.ToString(SERIAL_NO_FORMAT)
 
             ' 測定値
             If .LogFileData.AwDispDigit = 0 Then
                 ' 測定値を表示
-                TxtMeasureValue.Text = .LogFileData.CellAw.ToString("0.00 ")
+                TxtMeasureValue.Text = .LogFileData.CellAw.ToString(AW_FORMAT_2DIGIT)
             Else
                 ' 測定値を表示
-                TxtMeasureValue.Text = .LogFileData.CellAw.ToString("0.000")
+                TxtMeasureValue.Text = .LogFileData.CellAw.ToString(AW_FORMAT_3DIGIT)
             End If
 
 
@@ -98,10 +98,10 @@ Public Class FrmLogData
             ' 測定値の小数点表示桁数を変更
             If LogFileInfo.LogFileData.AwDispDigit = 0 Then
                 ' 測定値を表示
-                .Columns("colCellAw").DefaultCellStyle.Format = "0.00 "
+                .Columns("colCellAw").DefaultCellStyle.Format = AW_FORMAT_2DIGIT
             Else
                 ' 測定値を表示
-                .Columns("colCellAw").DefaultCellStyle.Format = "0.000"
+                .Columns("colCellAw").DefaultCellStyle.Format = AW_FORMAT_3DIGIT
             End If
 
         End With
@@ -141,8 +141,8 @@ Public Class FrmLogData
         '---------------------------------------------------------------------------
         With dlgFileSave
             .InitialDirectory = DATA_SAVE_FOLDER
-            .DefaultExt = ".csv"
-            .FileName = "*.csv"
+            .DefaultExt = DATA_FILE_EXT
+            .FileName = "*" & DATA_FILE_EXT
             .Filter = My.Resources.CSV_FILE_FILTER
             ' A name that does not exist yet must be accepted, and OverwritePrompt asks before an
             ' existing file is replaced.

@@ -261,7 +261,7 @@ Public Class FrmMain
                 ret = Comm_RCS(rdt)
                 If ret = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Exit Do
                     End If
@@ -470,7 +470,7 @@ Public Class FrmMain
 
                 If ret = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
                     RetryCount += 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Usb_DeviceClose()
                         Button_Enable()
@@ -521,7 +521,7 @@ Public Class FrmMain
                 ret = Comm_RCL(rcl)
                 If ret = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Exit Do
                     End If
@@ -587,7 +587,7 @@ Public Class FrmMain
                     ret = Comm_RLF(ii, rlf)
                     If ret = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
                         RetryCount = RetryCount + 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             ' After three timeouts on one file, the loop moves on to the next file
                             ' and that entry keeps its default values.
                             Exit Do
@@ -726,20 +726,21 @@ Public Class FrmMain
                 ret = Comm_ELF(rdt)
                 If ret = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Exit Do
                     End If
                 ElseIf ret = EnumCOMM_RESPONSE.COMM_RES_OK Then
                     st = rdt.Split(",")
                     ' The second character of the first field is a status code. It is compared
-                    ' with the numeric value of COMM_RES_OK, and 4 means the erase failed.
+                    ' with the numeric value of COMM_RES_OK, and COMM_RES_ERROR_NOTACCEPT means the
+                    ' erase failed.
                     Id = st(0).Substring(1, 1)
                     Select Case Id
                         Case EnumCOMM_RESPONSE.COMM_RES_OK
                             Call DispMessage_Finish_LogFileErase()
 
-                        Case 4
+                        Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                             Call DispMessage_Error_LogFileErase()
 
                     End Select
@@ -793,7 +794,7 @@ Public Class FrmMain
                 ret = Comm_WCL(rdt)
                 If ret = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Exit Do
                     End If
@@ -818,7 +819,7 @@ Public Class FrmMain
                 ret = Comm_RCL(rdt)
                 If ret = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Exit Do
                     End If
@@ -1007,10 +1008,10 @@ Public Class FrmMain
                     If .LogFileData.AwDispDigit = 0 Then
                         ' The trailing space keeps two-digit values as wide as three-digit ones:
                         ' 0.853 shows as "0.85 " or "0.853".
-                        AwString = .LogFileData.CellAw.ToString("0.00 ")
+                        AwString = .LogFileData.CellAw.ToString(AW_FORMAT_2DIGIT)
 
                     Else
-                        AwString = .LogFileData.CellAw.ToString("0.000")
+                        AwString = .LogFileData.CellAw.ToString(AW_FORMAT_3DIGIT)
 
                     End If
 
@@ -1019,7 +1020,7 @@ Public Class FrmMain
                     ' "000123".
                     DgvLogFile.Rows.Add(ii _
                         , .LogFileData.MeasureDateTime.ToString(My.Resources.LOGFILE_DATETIME_FORMAT) _
-                        , .LogFileData.SerialNo.ToString("000000") _
+                        , .LogFileData.SerialNo.ToString(SERIAL_NO_FORMAT) _
                         , AwString)
                 End With
 
@@ -1081,14 +1082,14 @@ Public Class FrmMain
         Select Case ret
             Case EnumCOMM_RESPONSE.COMM_RES_OK
                 ' The status code is the second character of the first field. A code other than
-                ' the value of COMM_RES_OK or 4 falls through to parsing.
+                ' the value of COMM_RES_OK or COMM_RES_ERROR_NOTACCEPT falls through to parsing.
                 Id = LogReceiveData.Split(",")(0).Substring(1, 1)
                 Select Case Id
                     Case EnumCOMM_RESPONSE.COMM_RES_OK
                         ' データ数をセット
                         PrgDataGetCount.Value = DeviceInfo.LogFileInfo(LogFileSelect).LogFileData.LogDataCount
 
-                    Case 4
+                    Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                         TmrTick.Stop()
                         ProgressPanel.Visible = False
 
@@ -1096,7 +1097,8 @@ Public Class FrmMain
 
                         BtnGetLogData.Text = My.Resources.LABEL_GET_LOGDATA_START
 
-                        ' Returns 4 to the caller, which then does not open the log data screen.
+                        ' Returns that code to the caller, which then does not open the log data
+                        ' screen.
                         ret = Id
 
                         Usb_DeviceClose()
@@ -1202,7 +1204,7 @@ Public Class FrmMain
         Dim Size As Integer
 
         ' 中断コードを送って通信を中断する
-        Usb.Send(ChrW(21))
+        Usb.Send(ChrW(NAK))
 
         CommCancelFlag = True
 
@@ -1465,7 +1467,7 @@ Public Class FrmMain
 
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Set_MeasureMode = 0
 
@@ -1530,7 +1532,7 @@ Public Class FrmMain
 
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         Set_AwDispDigit = 0
 

@@ -203,7 +203,7 @@ Exit_STABILITY_ADJ_SET:
         Dim TempInteger As Integer
         Dim CommRx As String
 
-        If Comm_DeviceCheck() <> 0 Then
+        If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             TempInteger = False
             GoTo Exit_WCA
         End If
@@ -234,7 +234,7 @@ Exit_STABILITY_ADJ_SET:
                     ' Only timeouts are retried, and the third timeout in a row ends the loop with
                     ' failure. Any other response ends it after a single attempt.
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         TempInteger = False
                     End If
@@ -262,7 +262,7 @@ Exit_WCA:
         Dim TempInteger As Integer
         Dim CommRx As String
 
-        If Comm_DeviceCheck() <> 0 Then
+        If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             TempInteger = False
             GoTo Exit_WCT
         End If
@@ -289,7 +289,7 @@ Exit_WCA:
                     DispMessage_Finish_MakerSetup_Set_CellTempMonitorRange(TempInteger)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         TempInteger = False
                     End If
@@ -316,7 +316,7 @@ Exit_WCT:
         Dim CommRx As String
         Dim str_rx() As String
 
-        If Comm_DeviceCheck() <> 0 Then
+        If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             TempInteger = False
             GoTo Exit_RNA
         End If
@@ -357,7 +357,7 @@ Exit_WCT:
                     DispMessage_Finish_MakerSetup_Get_AwAdjust(TempInteger)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         TempInteger = False
                     End If
@@ -398,7 +398,7 @@ Exit_WCT:
                         DispMessage_Finish_MakerSetup_Get_AwAdjust(TempInteger)
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         RetryCount = RetryCount + 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_CommTimeout()
                             TempInteger = False
                         End If
@@ -424,7 +424,7 @@ Exit_RNA:
         Dim TempInteger As Integer
         Dim CommRx As String
 
-        If Comm_DeviceCheck() <> 0 Then
+        If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             TempInteger = False
             GoTo Exit_WNA
         End If
@@ -452,7 +452,7 @@ Exit_RNA:
                     DispMessage_Finish_MakerSetup_Set_AwAdjust(TempInteger)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         TempInteger = False
                     End If
@@ -486,7 +486,7 @@ Exit_RNA:
                         DispMessage_Finish_MakerSetup_Set_AwAdjust(TempInteger)
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         RetryCount = RetryCount + 1
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_CommTimeout()
                             TempInteger = False
                         End If
@@ -511,7 +511,7 @@ Exit_WNA:
         Dim TempInteger As Integer
         Dim CommRx As String
 
-        If Comm_DeviceCheck() <> 0 Then
+        If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             TempInteger = False
             GoTo Exit_WNA
         End If
@@ -538,7 +538,7 @@ Exit_WNA:
                     DispMessage_Finish_MakerSetup_Set_QuickMode_AwAdjust(TempInteger)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         TempInteger = False
                     End If
@@ -562,7 +562,7 @@ Exit_WNA:
         Dim TempInteger As Integer
         Dim CommRx As String
 
-        If Comm_DeviceCheck() <> 0 Then
+        If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
             TempInteger = False
             GoTo Exit_WNA
         End If
@@ -589,7 +589,7 @@ Exit_WNA:
                     DispMessage_Finish_MakerSetup_Set_StabilityMode_AwAdjust(TempInteger)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
                         TempInteger = False
                     End If

@@ -62,9 +62,9 @@ Partial Public Class FrmMakerSetup
 		Dim ret As Integer
 		Call Button_Disable()
 		With DlgFileLoad
-			.InitialDirectory = "C:\VELVADOR-TORRAREL\Data"
-			.DefaultExt = ".awmaker"
-			.FileName = "*.awmaker"
+			.InitialDirectory = DATA_SAVE_FOLDER
+			.DefaultExt = MAKER_CELL_DATA_FILE_EXT
+			.FileName = "*" & MAKER_CELL_DATA_FILE_EXT
 			.Filter = My.Resources.MAKER_CELL_DATA_FILE_FILTER
 			.AddExtension = True
 			.CheckFileExists = True
@@ -99,12 +99,12 @@ Partial Public Class FrmMakerSetup
 		Dim ret As DialogResult
 		Call Button_Disable()
 
-		defFileName = "*.awmaker"
+		defFileName = "*" & MAKER_CELL_DATA_FILE_EXT
 		With DlgFileSave
 			.AddExtension = True
 			.Filter = "awmakerﾌｧｲﾙ(*.awmaker)|*.awmaker|全てのﾌｧｲﾙ(*.*)|*.*"
 			.FilterIndex = 0
-			.InitialDirectory = "C:\VELVADOR-TORRAREL\Data"
+			.InitialDirectory = DATA_SAVE_FOLDER
 			.FileName = defFileName
 			.Title = "保存先ファイルを指定して下さい"
 

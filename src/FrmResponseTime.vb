@@ -493,7 +493,7 @@ Public Class FrmResponseTime
 
                     ' Up to three attempts are made. The third timeout in a row gives up and
                     ' reports it.
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         '書き込み失敗
                         success_flag = 0
                         'メッセージ表示
@@ -529,7 +529,7 @@ Public Class FrmResponseTime
             .AddExtension = True
             .Filter = My.Resources.CSV_FILE_FILTER
             .FilterIndex = 0
-            .InitialDirectory = "C:\VELVADOR-TORRAREL\Data"
+            .InitialDirectory = DATA_SAVE_FOLDER
             .FileName = InitFileName
             .Title = My.Resources.CSV_FILE_SAVE_TITLE
         End With

@@ -21,7 +21,7 @@ Module ModCellDataFile
 
             Fo.WriteLine(My.Resources.TITLE_FILE_NAME & "," & fname)
             ' Written zero-padded to six digits, e.g. 42 becomes "000042".
-            Fo.WriteLine(My.Resources.TITLE_SERIAL_NO & "," & usercell.SerialNo.ToString("000000"))
+            Fo.WriteLine(My.Resources.TITLE_SERIAL_NO & "," & usercell.SerialNo.ToString(SERIAL_NO_FORMAT))
             ' Only coefficient sets 0 and 1 are stored, and they follow the line type: Aw, a, b,
             ' then Aw, a, b.
             Fo.WriteLine(My.Resources.TITLE_CELL_STABILITY_COEFS & "," & usercell.Stability_LineType.ToString & "," & usercell.Stability_Coefs(0).Aw.ToString("0.000", FileCulture) & "," & usercell.Stability_Coefs(0).a.ToString("0.00000", FileCulture) & "," & usercell.Stability_Coefs(0).b.ToString("0.00000", FileCulture) & "," & usercell.Stability_Coefs(1).Aw.ToString("0.000", FileCulture) & "," & usercell.Stability_Coefs(1).a.ToString("0.00000", FileCulture) & "," & usercell.Stability_Coefs(1).b.ToString("0.00000", FileCulture))
@@ -66,18 +66,18 @@ Module ModCellDataFile
 
             ' Both the Japanese and the English header are accepted, whatever language the
             ' resources use.
-            If (Fi(0) = "セルデータファイル" Or Fi(0) = "Sample Cell Data File") Then
+            If (Fi(0) = TITLE_CELL_DATA_FILE Or Fi(0) = TITLE_CELL_DATA_FILE_EN) Then
                 For line = 1 To UBound(Fi)
                     Fi(line) = Fi(line).Replace("""", "")
                     Buf = Fi(line).Split(",")
                     ' Lines can come in any order. A later line with the same label overwrites an
                     ' earlier one, and unknown labels are ignored.
                     Select Case Buf(0)
-                        Case "ファイル名", "File Name"
-                        Case "シリアル番号", "Serial No."
+                        Case TITLE_FILE_NAME, TITLE_FILE_NAME_EN
+                        Case TITLE_SERIAL_NO, TITLE_SERIAL_NO_EN
                             usercell.SerialNo = Buf(1)
 
-                        Case "クイックモード校正係数", "Quick Mode Calibration Factor"
+                        Case TITLE_CELL_QUICK_COEFS, TITLE_CELL_QUICK_COEFS_EN
                             ' ReDim (2) makes elements 0 to 2, but only 0 and 1 are read.
                             ReDim usercell.Quick_Coefs(2)
                             usercell.Quick_LineType = Buf(1)
@@ -88,7 +88,7 @@ Module ModCellDataFile
                             usercell.Quick_Coefs(1).a = Single.Parse(Buf(6), FileCulture)
                             usercell.Quick_Coefs(1).b = Single.Parse(Buf(7), FileCulture)
 
-                        Case "スタビリティモード校正係数", "Stability Mode Calibration Factor"
+                        Case TITLE_CELL_STABILITY_COEFS, TITLE_CELL_STABILITY_COEFS_EN
                             ReDim usercell.Stability_Coefs(2)
                             usercell.Stability_LineType = Buf(1)
                             usercell.Stability_Coefs(0).Aw = Single.Parse(Buf(2), FileCulture)
@@ -99,17 +99,17 @@ Module ModCellDataFile
                             usercell.Stability_Coefs(1).b = Single.Parse(Buf(7), FileCulture)
 
                         ' Any of these four labels fills Measure5MinValue.
-                        Case "5分経過時測定値", "Measured Value after 5 minutes", "規定時間経過時測定値", "Measured Value after Regulation Time"
+                        Case TITLE_MEASURE_5MIN_VALUE, TITLE_MEASURE_5MIN_VALUE_EN, TITLE_MEASURE_REGULATION_TIME_VALUE, TITLE_MEASURE_REGULATION_TIME_VALUE_EN
                             usercell.Measure5MinValue = Single.Parse(Buf(1), FileCulture)
-                        Case "測定時間経過時測定値", "Measured Value after Measurement Time"
+                        Case TITLE_MEASURE_TIME_VALUE, TITLE_MEASURE_TIME_VALUE_EN
                             usercell.MeasureTimeValue = Single.Parse(Buf(1), FileCulture)
-                        Case "応答時間補正値", "Response Time Calibration Value"
+                        Case TITLE_RESPONSE_TIME_ADJ_VALUE, TITLE_RESPONSE_TIME_ADJ_VALUE_EN
                             usercell.ResponseTimeAdjValue = Single.Parse(Buf(1), FileCulture)
-                        Case "備考", "Comments"
+                        Case TITLE_COMMENT, TITLE_COMMENT_EN
                             usercell.Comment = Trim(Buf(1))
-                        Case "作業者名", "Operator's name"
+                        Case TITLE_OPERATOR, TITLE_OPERATOR_EN
                             usercell.OperatorName = Trim(Buf(1))
-                        Case "基準水分活性", "Standard Water Activity"
+                        Case TITLE_STDAW, TITLE_STDAW_EN
                             ' Indexes 1 to 3 are used, matching the save layout. Element 0 is
                             ' reset to zero.
                             ReDim usercell.Quick_StdAw(3)
@@ -192,16 +192,16 @@ Module ModCellDataFile
             Fi = File.ReadAllLines(FileName, System.Text.Encoding.GetEncoding("utf-8"))
             Fi(0) = Fi(0).Replace("""", "")
 
-            If (Fi(0) = "メーカーセルデータファイル" Or Fi(0) = "Sample Cell Data File for manufacturer") Then
+            If (Fi(0) = TITLE_MAKER_CELL_DATA_FILE Or Fi(0) = TITLE_MAKER_CELL_DATA_FILE_EN) Then
                 For line = 1 To UBound(Fi)
                     Fi(line) = Fi(line).Replace("""", "")
                     Buf = Fi(line).Split(",")
                     Select Case Buf(0)
-                        Case "ファイル名", "File Name"
+                        Case TITLE_FILE_NAME, TITLE_FILE_NAME_EN
 
                         ' The Japanese label here differs from the user cell file's label, while
                         ' the English one is the same.
-                        Case "クイックモード補正係数", "Quick Mode Calibration Factor"
+                        Case TITLE_MAKER_CELL_QUICK, TITLE_MAKER_CELL_QUICK_EN
                             Quick_LineType = Buf(1)
                             For spt_no = 0 To 4
                                 ' Point n is read from fields 2+3n to 4+3n, e.g. point 4 from
@@ -211,7 +211,7 @@ Module ModCellDataFile
                                 QuickCoefs(spt_no).b = Single.Parse(Buf(4 + spt_no * 3), FileCulture)
                             Next
 
-                        Case "スタビリティモード補正係数", "Stability Mode Calibration Factor"
+                        Case TITLE_MAKER_CELL_STABILITY, TITLE_MAKER_CELL_STABILITY_EN
                             Stability_LineType = Buf(1)
                             For spt_no = 0 To 4
                                 StabilityCoefs(spt_no).Aw = Single.Parse(Buf(2 + spt_no * 3), FileCulture)

@@ -22,14 +22,14 @@ Module UsbModule
         End If
     End Function
 
-    Public Function Usb_GetDeviceCount() As FTD2XX.FT_RESULT_t
+    Public Function Usb_GetDeviceCount() As Integer
         Dim lngDevCount As Integer
 
         FT_Result = FTD2XX.FT_GetNumberOfDevices(lngDevCount, vbNullChar, &H80000000)
         If FT_Result = FTD2XX.FT_RESULT_t.FT_OK Then
             Usb_GetDeviceCount = lngDevCount
         Else
-            Usb_GetDeviceCount = FTD2XX.FT_RESULT_t.FT_OK
+            Usb_GetDeviceCount = 0
         End If
     End Function
 

@@ -13,7 +13,7 @@ Module modDispMessage
         Dim MsgTitleName As String
 
         ' This title is fixed, not read from the resources, so it is the same in every language.
-        MsgTitleName = "VELVADOR-TORRAREL"
+        MsgTitleName = APP_NAME
 
         ' An Information box has only an OK button, so the result is always Ok. The return value
         ' keeps the same signature as the question dialogs.
@@ -674,7 +674,7 @@ Module modDispMessage
 
         ' This title is fixed, not read from the resources, so it does not change with the
         ' language.
-        MsgTitleName = "VELVADOR-TORRAREL"
+        MsgTitleName = APP_NAME
 
         DispMessage_Error_NotTargetFile = MsgBox(My.Resources.MSG_ERROR_NOT_TARGET_FILE, MsgBoxStyle.Critical, MsgTitleName)
     End Function
@@ -790,7 +790,7 @@ Module modDispMessage
 
         ' This title is fixed, not read from the resources, so only the message text is localized
         ' here.
-        MsgTitleName = "VELVADOR-TORRAREL"
+        MsgTitleName = APP_NAME
 
         DispMessage_Error_LogData = MsgBox(My.Resources.MSG_ERROR_COMM_LOGDATA, MsgBoxStyle.Critical, MsgTitleName)
     End Function

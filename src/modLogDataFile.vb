@@ -45,7 +45,7 @@ Module modLogDataFile
         SW.WriteLine(My.Resources.TITLE_MEASURE_DATETIME & "," & LogFileInfo.LogFileData.MeasureDateTime.ToString(My.Resources.LOGFILE_DATETIME_FORMAT))
 
         ' Zero-padded to six digits, so 42 is written as 000042, and CLng reads it back as 42.
-        SW.WriteLine(My.Resources.TITLE_SERIAL_NO & "," & LogFileInfo.LogFileData.SerialNo.ToString("000000"))
+        SW.WriteLine(My.Resources.TITLE_SERIAL_NO & "," & LogFileInfo.LogFileData.SerialNo.ToString(SERIAL_NO_FORMAT))
 
         'ステャビリティー校正係数
         SW.WriteLine(My.Resources.TITLE_CELL_STABILITY_COEFS & "," & LogFileInfo.LogFileData.Stability_LineType.ToString() & _
@@ -63,9 +63,9 @@ Module modLogDataFile
         If (LogFileInfo.LogFileData.AwDispDigit = 0) Then
             ' AwDispDigit 0 gives two decimals and any other value gives three. The data rows
             ' below always use three.
-            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString("0.00 ", FileCulture))
+            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString(AW_FORMAT_2DIGIT, FileCulture))
         Else
-            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString("0.000", FileCulture))
+            SW.WriteLine(My.Resources.TITLE_MEASURE_VALUE & "," & LogFileInfo.LogFileData.CellAw.ToString(AW_FORMAT_3DIGIT, FileCulture))
         End If
 
         '測定モード
@@ -163,34 +163,34 @@ Module modLogDataFile
                     DataCell = Raw(i).Split(","c)
                     Select Case DataCell(0)
                         ' The stored file name is not applied on load.
-                        Case "保存ファイル名", "Save File Name"
+                        Case TITLE_SAVE_FILE_NAME, TITLE_SAVE_FILE_NAME_EN
                             'ログファイル名
-                        Case "記録者", "Recorder"
+                        Case TITLE_PERSON, TITLE_PERSON_EN
                             '測定者
                             LogFileInfo.Person = DataCell(1)
-                        Case "備考", "Comments"
+                        Case TITLE_COMMENT, TITLE_COMMENT_EN
                             '備考
                             ReDim LogFileInfo.Comment(DataCell.Length - 2)
                             For j = 1 To DataCell.Length - 1
                                 LogFileInfo.Comment(j - 1) = DataCell(j)
                             Next j
-                        Case "測定モード", "Measurement Mode"
+                        Case TITLE_MEASURE_MODE, TITLE_MEASURE_MODE_EN
                             '測定モード
                             LogFileInfo.LogFileData.MeasureMode = CInt(DataCell(1))
-                        Case "安定時間[分]", "Stabilization Time [min.]"
+                        Case TITLE_JUDGE_TIME, TITLE_JUDGE_TIME_EN
                             '安定時間
                             LogFileInfo.LogFileData.JudgeTime = CInt(DataCell(1))
-                        Case "許容値aw", "Tolerance aw"
+                        Case TITLE_JUDGE_RANGE, TITLE_JUDGE_RANGE_EN
                             '許容aw
                             LogFileInfo.LogFileData.JudgeRange = Single.Parse(DataCell(1), FileCulture)
-                        Case "測定日時", "Measurement Date & Time"
+                        Case TITLE_MEASURE_DATETIME, TITLE_MEASURE_DATETIME_EN
                             '測定日時
                             LogFileInfo.LogFileData.MeasureDateTime = Date.Parse(DataCell(1), mycul, System.Globalization.DateTimeStyles.AssumeLocal)
                             TimeWork = CDate(LogFileInfo.LogFileData.MeasureDateTime)
-                        Case "シリアル番号", "Serial No."
+                        Case TITLE_SERIAL_NO, TITLE_SERIAL_NO_EN
                             'Serial No.
                             LogFileInfo.LogFileData.SerialNo = CLng(DataCell(1))
-                        Case "クイックモード校正係数", "Quick Mode Calibration Factor"
+                        Case TITLE_CELL_QUICK_COEFS, TITLE_CELL_QUICK_COEFS_EN
                             ' クイック校正係数 
                             ReDim LogFileInfo.LogFileData.Quick_Coefs(2)
                             LogFileInfo.LogFileData.Quick_LineType = CInt(DataCell(1))
@@ -200,7 +200,7 @@ Module modLogDataFile
                             LogFileInfo.LogFileData.Quick_Coefs(1).Aw = Single.Parse(DataCell(5), FileCulture)
                             LogFileInfo.LogFileData.Quick_Coefs(1).a = Single.Parse(DataCell(6), FileCulture)
                             LogFileInfo.LogFileData.Quick_Coefs(1).b = Single.Parse(DataCell(7), FileCulture)
-                        Case "スタビリティモード校正係数", "Stability Mode Calibration Factor"
+                        Case TITLE_CELL_STABILITY_COEFS, TITLE_CELL_STABILITY_COEFS_EN
                             ' ステャビリティー校正係数 
                             ReDim LogFileInfo.LogFileData.Stability_Coefs(2)
                             LogFileInfo.LogFileData.Stability_LineType = CInt(DataCell(1))
@@ -210,37 +210,37 @@ Module modLogDataFile
                             LogFileInfo.LogFileData.Stability_Coefs(1).Aw = Single.Parse(DataCell(5), FileCulture)
                             LogFileInfo.LogFileData.Stability_Coefs(1).a = Single.Parse(DataCell(6), FileCulture)
                             LogFileInfo.LogFileData.Stability_Coefs(1).b = Single.Parse(DataCell(7), FileCulture)
-                        Case "測定値", "Measurement Value"
+                        Case TITLE_MEASURE_VALUE, TITLE_MEASURE_VALUE_EN
                             '水分活性値
                             LogFileInfo.LogFileData.CellAw = Single.Parse(DataCell(1), FileCulture)
                             ' A later count line overrides this value, so the measurement value
                             ' line must come first, as Save_LogData writes it.
                             LogFileInfo.LogFileData.LogDataCount = 1
-                        Case "セル内温度[℃]", "In-Cell Temp.[℃]"
+                        Case TITLE_CELL_TEMP_VALUE, TITLE_CELL_TEMP_VALUE_EN
                             'セル内温度
                             LogFileInfo.LogFileData.CellTemp = Single.Parse(DataCell(1), FileCulture)
-                        Case "セル内温度最小値[℃]", "Min. In-Cell Temp. [℃]"
+                        Case TITLE_CELL_TEMP_MIN, TITLE_CELL_TEMP_MIN_EN
                             'セル内テ゛ータ－測定内温度最小値
                             LogFileInfo.LogFileData.CellTemp_Min = Single.Parse(DataCell(1), FileCulture)
-                        Case "セル内温度最大値[℃]", "Max. In-Cell Temp. [℃]"
+                        Case TITLE_CELL_TEMP_MAX, TITLE_CELL_TEMP_MAX_EN
                             'セル内テ゛ータ－測定内温度最大値
                             LogFileInfo.LogFileData.CellTemp_Max = Single.Parse(DataCell(1), FileCulture)
-                        Case "温度[℃]", "Temp.[℃]"
+                        Case TITLE_TEMP_VALUE, TITLE_TEMP_VALUE_EN
                             '温度測定値
                             LogFileInfo.LogFileData.Temp = Single.Parse(DataCell(1), FileCulture)
-                        Case "湿度[%RH]", "Humidity [%RH]"
+                        Case TITLE_HUMI_VALUE, TITLE_HUMI_VALUE_EN
                             '湿度測定値
                             LogFileInfo.LogFileData.Humi = Single.Parse(DataCell(1), FileCulture)
-                        Case "校正係数警報", "Calibration Factor Alert"
+                        Case TITLE_CELL_COEFS_ALARM, TITLE_CELL_COEFS_ALARM_EN
                             '校正係数警報
                             LogFileInfo.LogFileData.CellCoefs_Alarm = CInt(DataCell(1))
-                        Case "セル内温度変動", "In-Cell Temp. Fluctuation"
+                        Case TITLE_CELL_TEMP_ERROR, TITLE_CELL_TEMP_ERROR_EN
                             '温度エラー
                             LogFileInfo.LogFileData.CellTemp_Error = CInt(DataCell(1))
-                        Case "水分活性表示桁数", "Number of display digits for Water Activity"
+                        Case TITLE_AW_DISP_DIGIT, TITLE_AW_DISP_DIGIT_EN
                             '水分活性表示小数桁
                             LogFileInfo.LogFileData.AwDispDigit = CInt(DataCell(1))
-                        Case "データ数", "Number of Data"
+                        Case TITLE_LOG_DATA_COUNT, TITLE_LOG_DATA_COUNT_EN
                             'データー数
                             LogFileInfo.LogFileData.LogDataCount = CInt(CLng(DataCell(1)))
                             'データーカウントクリア
@@ -250,12 +250,12 @@ Module modLogDataFile
                             ' restarts at 0.
                             ReDim MeasureData(LogFileInfo.LogFileData.LogDataCount - 1)
 
-                        Case "記録間隔[秒]", "Logging Interval [sec.]"
+                        Case TITLE_LOG_INTERVAL, TITLE_LOG_INTERVAL_EN
                             '記録間隔
                             LogFileInfo.LogFileData.LogInterval = CInt(DataCell(1))
                             LogInterval = CInt(DataCell(1))
 
-                        Case "応答時間補正値", "Response Time Calibration Value"
+                        Case TITLE_RESPONSE_TIME_ADJ_VALUE, TITLE_RESPONSE_TIME_ADJ_VALUE_EN
                             '応答時間補正値
                             LogFileInfo.LogFileData.ResponseTimeAdjValue = Single.Parse(DataCell(1), FileCulture)
 

@@ -13,10 +13,10 @@ Module modRegistry
         Dim RegVersion As String
 
         '最初の版か、レジストリ初期化版でなければ、初期化する
-        RegVersion = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "Version", "") 'Registry Version
-        ' Any stored version other than "0.01" triggers a rebuild. An empty string means nothing
+        RegVersion = GetSetting(APP_NAME, "SYSTEM", "Version", "") 'Registry Version
+        ' Any stored version other than REGISTRY_VERSION triggers a rebuild. An empty string means nothing
         ' has been stored yet, and any other value is treated as an older layout.
-        If RegVersion <> "0.01" Then
+        If RegVersion <> REGISTRY_VERSION Then
             If RegVersion = "" Then
                 DispMessage_Registry_NewMake()
                 Init_Registry()
@@ -55,7 +55,7 @@ Module modRegistry
     ''' </summary>
     Public Sub Init_Registry()
 
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "Version", "0.01")
+        SaveSetting(APP_NAME, "SYSTEM", "Version", REGISTRY_VERSION)
 
         Reg_Init_OperatorInfo()
 
@@ -78,7 +78,7 @@ Module modRegistry
 
     Public Sub Reg_Load_SystemPassword()
 
-        SystemPassword = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "Pwd", "")
+        SystemPassword = GetSetting(APP_NAME, "SYSTEM", "Pwd", "")
 
     End Sub
 
@@ -103,11 +103,11 @@ Module modRegistry
 
             ' A stored count that is not a number makes CShort throw. Operator keys above this
             ' count are never read.
-            .OperatorRegCount = CShort(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "OperatorRegCount", "0"))
+            .OperatorRegCount = CShort(GetSetting(APP_NAME, "SYSTEM", "OperatorRegCount", "0"))
             .OperatorNames = New Collection
             For i = 1 To .OperatorRegCount
                 strName = "Operator" & i.ToString
-                strIndex = GetSetting("VELVADOR-TORRAREL", "SYSTEM", strName, "")
+                strIndex = GetSetting(APP_NAME, "SYSTEM", strName, "")
                 ' Loading stops at the first gap, so entries after a missing one are lost until
                 ' they are saved again.
                 If strIndex = "" Then Exit For
@@ -115,7 +115,7 @@ Module modRegistry
                 ' can end up shorter than OperatorRegCount.
                 If IsAscNum(strIndex) Then .OperatorNames.Add(strIndex)
             Next i
-            .LastOperator = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "LastOperator", "")
+            .LastOperator = GetSetting(APP_NAME, "SYSTEM", "LastOperator", "")
             ' A last operator that fails IsAscNum is cleared rather than kept.
             If Not IsAscNum(.LastOperator) Then .LastOperator = ""
 
@@ -139,10 +139,10 @@ Module modRegistry
             ' Collection items are 1-based, which matches the key numbering.
             For i = 1 To CShort(.OperatorNames.Count)
                 strName = "Operator" & i.ToString
-                SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strName, CStr(.OperatorNames.Item(i)))
+                SaveSetting(APP_NAME, "SYSTEM", strName, CStr(.OperatorNames.Item(i)))
             Next i
-            SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
-            SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "LastOperator", .LastOperator.ToString)
+            SaveSetting(APP_NAME, "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
+            SaveSetting(APP_NAME, "SYSTEM", "LastOperator", .LastOperator.ToString)
         End With
 
     End Sub
@@ -154,11 +154,11 @@ Module modRegistry
 
     Public Sub Reg_Load_DataSaveFolder()
         ' This reads only the path. Nothing here checks or creates the folder.
-        DataSaveFolder = GetSetting("VELVADOR-TORRAREL", "SYSTEM", "DataSaveFolder", "C:\VELVADOR-TORRAREL\Data")
+        DataSaveFolder = GetSetting(APP_NAME, "SYSTEM", "DataSaveFolder", DATA_SAVE_FOLDER)
     End Sub
 
     Public Sub Reg_Save_DataSaveFolder()
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "DataSaveFolder", DataSaveFolder)
+        SaveSetting(APP_NAME, "SYSTEM", "DataSaveFolder", DataSaveFolder)
     End Sub
 
     Public Sub Reg_Init_Setup()
@@ -167,24 +167,24 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_Setup()
-        SetData.MeasureMode = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "MeasureMode", "1"))
-        SetData.JudgeTime = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeTime", "4"))
+        SetData.MeasureMode = CInt(GetSetting(APP_NAME, "SYSTEM", "MeasureMode", "1"))
+        SetData.JudgeTime = CInt(GetSetting(APP_NAME, "SYSTEM", "JudgeTime", "4"))
         ' Values are written with ToString and read back with CSng. Both use the current culture,
         ' so a decimal value like 0.001 round-trips only while the decimal separator stays the
         ' same.
-        SetData.JudgeRange = CSng(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeRange", "0.001"))
-        SetData.LogInterval = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "LogInterval", "60"))
-        SetData.ResponseTimeCal_MeasureTime = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_MeasureTime", "5"))
-        SetData.ResponseTimeCal_LogInterval = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_LogInterval", "0"))
+        SetData.JudgeRange = CSng(GetSetting(APP_NAME, "SYSTEM", "JudgeRange", "0.001"))
+        SetData.LogInterval = CInt(GetSetting(APP_NAME, "SYSTEM", "LogInterval", "60"))
+        SetData.ResponseTimeCal_MeasureTime = CInt(GetSetting(APP_NAME, "SYSTEM", "ResponseTimeCal_MeasureTime", "5"))
+        SetData.ResponseTimeCal_LogInterval = CInt(GetSetting(APP_NAME, "SYSTEM", "ResponseTimeCal_LogInterval", "0"))
     End Sub
 
     Public Sub Reg_Save_Setup()
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "MeasureMode", SetData.MeasureMode.ToString)
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeTime", SetData.JudgeTime.ToString)
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "JudgeRange", SetData.JudgeRange.ToString)
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "LogInterval", SetData.LogInterval.ToString)
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_MeasureTime", SetData.ResponseTimeCal_MeasureTime.ToString)
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", "ResponseTimeCal_LogInterval", SetData.ResponseTimeCal_LogInterval.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "MeasureMode", SetData.MeasureMode.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "JudgeTime", SetData.JudgeTime.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "JudgeRange", SetData.JudgeRange.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "LogInterval", SetData.LogInterval.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "ResponseTimeCal_MeasureTime", SetData.ResponseTimeCal_MeasureTime.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "ResponseTimeCal_LogInterval", SetData.ResponseTimeCal_LogInterval.ToString)
 
     End Sub
 
@@ -199,7 +199,7 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "Aw_LineType"
-        SetData.Aw_LineType = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "0"))
+        SetData.Aw_LineType = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "0"))
 
     End Sub
 
@@ -207,7 +207,7 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "Aw_LineType"
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.Aw_LineType.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.Aw_LineType.ToString)
 
     End Sub
 
@@ -226,7 +226,7 @@ Module modRegistry
             strTmp = "StdAw" & i.ToString
             ' The default is the value already in SetData.StdAw, so whatever StdAw holds before
             ' this call is kept when the key is missing. Indices run from 1 to 3.
-            SetData.StdAw(i) = CSng(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.StdAw(i).ToString))
+            SetData.StdAw(i) = CSng(GetSetting(APP_NAME, "SYSTEM", strTmp, SetData.StdAw(i).ToString))
         Next i
 
     End Sub
@@ -237,7 +237,7 @@ Module modRegistry
 
         For i = 1 To 3
             strTmp = "StdAw" & i.ToString
-            SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, CStr(SetData.StdAw(i).ToString))
+            SaveSetting(APP_NAME, "SYSTEM", strTmp, CStr(SetData.StdAw(i).ToString))
         Next i
 
     End Sub
@@ -253,9 +253,9 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "CalMode"
-        SetData.CalMode = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "1"))
+        SetData.CalMode = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "1"))
         strTmp = "StabilityModeCondition"
-        SetData.StabilityModeCondition = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "0"))
+        SetData.StabilityModeCondition = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "0"))
 
     End Sub
 
@@ -263,9 +263,9 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "CalMode"
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.CalMode.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.CalMode.ToString)
         strTmp = "StabilityModeCondition"
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.StabilityModeCondition.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.StabilityModeCondition.ToString)
 
     End Sub
 
@@ -280,7 +280,7 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "SampleTime"
-        SetData.SampleTime = CInt(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "30"))
+        SetData.SampleTime = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "30"))
 
     End Sub
 
@@ -288,7 +288,7 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "SampleTime"
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.SampleTime.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.SampleTime.ToString)
 
     End Sub
 
@@ -304,7 +304,7 @@ Module modRegistry
 
         strTmp = "SerialNo"
         ' A stored value that is not a whole number makes CLng throw.
-        SetData.SerialNo = CLng(GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "0"))
+        SetData.SerialNo = CLng(GetSetting(APP_NAME, "SYSTEM", strTmp, "0"))
 
     End Sub
 
@@ -314,7 +314,7 @@ Module modRegistry
         strTmp = "SerialNo"
         ' Zero-padded to six digits, so 42 is stored as "000042" and reads back as 42. Values
         ' above 999999 keep all their digits.
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.SerialNo.ToString("000000"))
+        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.SerialNo.ToString(SERIAL_NO_FORMAT))
 
     End Sub
 
@@ -338,64 +338,64 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        MakerSetData.CalCoefsAlarm_Min = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Min", "0.500"))
-        MakerSetData.CalCoefsAlarm_Max = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Max", "2.000"))
+        MakerSetData.CalCoefsAlarm_Min = CSng(GetSetting(APP_NAME, strTmp, "CalCoefsAlarm_Min", "0.500"))
+        MakerSetData.CalCoefsAlarm_Max = CSng(GetSetting(APP_NAME, strTmp, "CalCoefsAlarm_Max", "2.000"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_CellTempMonitor()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        MakerSetData.CellTempMonitorRange = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "CellTempMonitorRange", "1.0"))
+        MakerSetData.CellTempMonitorRange = CSng(GetSetting(APP_NAME, strTmp, "CellTempMonitorRange", "1.0"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_AwDispDigit()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        MakerSetData.AwDispDigit = CInt(GetSetting("VELVADOR-TORRAREL", strTmp, "AwDispDigit", "1"))
+        MakerSetData.AwDispDigit = CInt(GetSetting(APP_NAME, strTmp, "AwDispDigit", "1"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_AwAdjust_QuickMode()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        MakerSetData.AwAdjust_QuickMode_LineType = CInt(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_LineType", "0"))
+        MakerSetData.AwAdjust_QuickMode_LineType = CInt(GetSetting(APP_NAME, strTmp, "QuickMode_LineType", "0"))
         ' Indices 0 to 5 are written directly, so the array must have at least six elements before
         ' this runs.
-        MakerSetData.AwAdjust_QuickMode_Aw(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_0", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_1", "1.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_2", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_3", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_4", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_5", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_0", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_1", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_2", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_3", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_4", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_5", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(0) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_0", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(1) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_1", "1.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(2) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_2", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(3) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_3", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(4) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_4", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(5) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_5", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(0) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_0", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(1) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_1", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(2) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_2", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(3) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_3", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(4) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_4", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(5) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_5", "0.0"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_AwAdjust_StabilityMode()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        MakerSetData.AwAdjust_StabilityMode_LineType = CInt(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_LineType", "0"))
+        MakerSetData.AwAdjust_StabilityMode_LineType = CInt(GetSetting(APP_NAME, strTmp, "StabilityMode_LineType", "0"))
         ' Uses the same index range and defaults as the quick mode set but with separate keys, so
         ' the two sets are stored independently.
-        MakerSetData.AwAdjust_StabilityMode_Aw(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_0", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_1", "1.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_2", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_3", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_4", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_5", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(0) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_0", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(1) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_1", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(2) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_2", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(3) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_3", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(4) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_4", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(5) = CSng(GetSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_5", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(0) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_0", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(1) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_1", "1.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(2) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_2", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(3) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_3", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(4) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_4", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(5) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_5", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(0) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_0", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(1) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_1", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(2) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_2", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(3) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_3", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(4) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_4", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(5) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_5", "0.0"))
     End Sub
 
     Public Sub Reg_Save_MakerSetup()
@@ -410,60 +410,60 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Min", MakerSetData.CalCoefsAlarm_Min.ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "CalCoefsAlarm_Max", MakerSetData.CalCoefsAlarm_Max.ToString)
+        SaveSetting(APP_NAME, strTmp, "CalCoefsAlarm_Min", MakerSetData.CalCoefsAlarm_Min.ToString)
+        SaveSetting(APP_NAME, strTmp, "CalCoefsAlarm_Max", MakerSetData.CalCoefsAlarm_Max.ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_CellTempMonitor()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "CellTempMonitorRange", MakerSetData.CellTempMonitorRange.ToString)
+        SaveSetting(APP_NAME, strTmp, "CellTempMonitorRange", MakerSetData.CellTempMonitorRange.ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_AwDispDigit()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "AwDispDigit", MakerSetData.AwDispDigit.ToString)
+        SaveSetting(APP_NAME, strTmp, "AwDispDigit", MakerSetData.AwDispDigit.ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_AwAdjust_QuickMode()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_LineType", MakerSetData.AwAdjust_QuickMode_LineType.ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_0", MakerSetData.AwAdjust_QuickMode_Aw(0).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_1", MakerSetData.AwAdjust_QuickMode_Aw(1).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_2", MakerSetData.AwAdjust_QuickMode_Aw(2).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_3", MakerSetData.AwAdjust_QuickMode_Aw(3).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_4", MakerSetData.AwAdjust_QuickMode_Aw(4).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Aw_5", MakerSetData.AwAdjust_QuickMode_Aw(5).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_0", MakerSetData.AwAdjust_QuickMode_Adjust(0).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_1", MakerSetData.AwAdjust_QuickMode_Adjust(1).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_2", MakerSetData.AwAdjust_QuickMode_Adjust(2).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_3", MakerSetData.AwAdjust_QuickMode_Adjust(3).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_4", MakerSetData.AwAdjust_QuickMode_Adjust(4).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "QuickMode_Adjust_5", MakerSetData.AwAdjust_QuickMode_Adjust(5).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_LineType", MakerSetData.AwAdjust_QuickMode_LineType.ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_0", MakerSetData.AwAdjust_QuickMode_Aw(0).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_1", MakerSetData.AwAdjust_QuickMode_Aw(1).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_2", MakerSetData.AwAdjust_QuickMode_Aw(2).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_3", MakerSetData.AwAdjust_QuickMode_Aw(3).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_4", MakerSetData.AwAdjust_QuickMode_Aw(4).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_5", MakerSetData.AwAdjust_QuickMode_Aw(5).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_0", MakerSetData.AwAdjust_QuickMode_Adjust(0).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_1", MakerSetData.AwAdjust_QuickMode_Adjust(1).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_2", MakerSetData.AwAdjust_QuickMode_Adjust(2).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_3", MakerSetData.AwAdjust_QuickMode_Adjust(3).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_4", MakerSetData.AwAdjust_QuickMode_Adjust(4).ToString)
+        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_5", MakerSetData.AwAdjust_QuickMode_Adjust(5).ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_AwAdjust_StabilityMode()
         Dim strTmp As String
 
         strTmp = "MakerSetup"
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_LineType", MakerSetData.AwAdjust_StabilityMode_LineType.ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_0", MakerSetData.AwAdjust_StabilityMode_Aw(0).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_1", MakerSetData.AwAdjust_StabilityMode_Aw(1).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_2", MakerSetData.AwAdjust_StabilityMode_Aw(2).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_3", MakerSetData.AwAdjust_StabilityMode_Aw(3).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_4", MakerSetData.AwAdjust_StabilityMode_Aw(4).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Aw_5", MakerSetData.AwAdjust_StabilityMode_Aw(5).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_0", MakerSetData.AwAdjust_StabilityMode_Adjust(0).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_1", MakerSetData.AwAdjust_StabilityMode_Adjust(1).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_2", MakerSetData.AwAdjust_StabilityMode_Adjust(2).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_3", MakerSetData.AwAdjust_StabilityMode_Adjust(3).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_4", MakerSetData.AwAdjust_StabilityMode_Adjust(4).ToString)
-        SaveSetting("VELVADOR-TORRAREL", strTmp, "StabilityMode_Adjust_5", MakerSetData.AwAdjust_StabilityMode_Adjust(5).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_LineType", MakerSetData.AwAdjust_StabilityMode_LineType.ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_0", MakerSetData.AwAdjust_StabilityMode_Aw(0).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_1", MakerSetData.AwAdjust_StabilityMode_Aw(1).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_2", MakerSetData.AwAdjust_StabilityMode_Aw(2).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_3", MakerSetData.AwAdjust_StabilityMode_Aw(3).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_4", MakerSetData.AwAdjust_StabilityMode_Aw(4).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_5", MakerSetData.AwAdjust_StabilityMode_Aw(5).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_0", MakerSetData.AwAdjust_StabilityMode_Adjust(0).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_1", MakerSetData.AwAdjust_StabilityMode_Adjust(1).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_2", MakerSetData.AwAdjust_StabilityMode_Adjust(2).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_3", MakerSetData.AwAdjust_StabilityMode_Adjust(3).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_4", MakerSetData.AwAdjust_StabilityMode_Adjust(4).ToString)
+        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_5", MakerSetData.AwAdjust_StabilityMode_Adjust(5).ToString)
     End Sub
 
     Public Sub Reg_Init_Language()
@@ -477,7 +477,7 @@ Module modRegistry
         strTmp = "Language"
         ' The default is a culture name string, and this stores the text as is without checking
         ' it.
-        SetData.Language = GetSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, "en-US")
+        SetData.Language = GetSetting(APP_NAME, "SYSTEM", strTmp, "en-US")
 
     End Sub
 
@@ -485,7 +485,7 @@ Module modRegistry
         Dim strTmp As String
 
         strTmp = "Language"
-        SaveSetting("VELVADOR-TORRAREL", "SYSTEM", strTmp, SetData.Language)
+        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.Language)
 
     End Sub
 
