@@ -1,7 +1,7 @@
 Public Class FrmCal_Aw
 
     ' Cal_Aw mode
-    ' AwDevice : 0=Quick Cal Mode, 1=Stability Cal Mode
+    ' calMode : 0=Quick Cal Mode, 1=Stability Cal Mode
 
     ' About AW-Line Type
     ' USER_LINE_TYPE : 0= 1 Line, 1=2 Lines, 2=3 Lines
@@ -200,7 +200,7 @@ Public Class FrmCal_Aw
         myFormReady = True
     End Sub
 
-    Private Sub FrmCal_Temp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmCal_Aw_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Enter moves focus like Tab, and Shift+Enter moves backwards. KeyPreview lets the form
         ' see the key first.
         If e.KeyCode = Keys.Enter Then
@@ -288,8 +288,7 @@ Public Class FrmCal_Aw
 
 #Region "Form - Calibration start"
     Private Sub LblMeasureAwTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblMeasureAwTitle.Click
-        Dim type_index As Integer
-        Dim awdevice As Integer
+        Dim pointCount As Integer
         Dim i As Integer
 
         ' Clicking this header with that system password unlocks manual entry of measured values
@@ -298,14 +297,13 @@ Public Class FrmCal_Aw
         If SystemPassword = "sst" Then
             Aw_EditEnable = True
 
-            type_index = CboLineType.SelectedIndex + 1      'ComboBox index starts from 0
-            awdevice = type_index
+            pointCount = CboLineType.SelectedIndex + 1      'ComboBox index starts from 0
 
-            For i = 1 To awdevice
+            For i = 1 To pointCount
                 TxtAw(i).ReadOnly = False
                 TxtAw(i).TabStop = True
             Next
-            For i = awdevice + 1 To 3
+            For i = pointCount + 1 To 3
                 TxtAw(i).ReadOnly = True
                 TxtAw(i).TabStop = False
             Next
@@ -313,7 +311,7 @@ Public Class FrmCal_Aw
     End Sub
 
     Private Sub CboLineType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboLineType.SelectedIndexChanged
-        Dim awdevice As Integer
+        Dim pointCount As Integer
         Dim i As Integer
 
         ' Selection notice : display execution screen
@@ -321,11 +319,11 @@ Public Class FrmCal_Aw
         SetData.Aw_LineType = CboLineType.SelectedIndex                   ' Saving to SetData
         Reg_Save_Aw_LineType()                              ' Saving to Registry
 
-        awdevice = SetData.Aw_LineType + 1                 ' ComboBox index starts from 0
+        pointCount = SetData.Aw_LineType + 1                 ' ComboBox index starts from 0
 
         ' Rows above the selected point count are disabled and cleared, and any earlier finished
         ' sampling no longer counts.
-        For i = 1 To awdevice
+        For i = 1 To pointCount
             LblPointNo(i).Enabled = True
             TxtStdAw(i).Enabled = True
             TxtStdAw(i).TabStop = True
@@ -338,7 +336,7 @@ Public Class FrmCal_Aw
                 TxtAw(i).TabStop = False
             End If
         Next
-        For i = awdevice + 1 To 3
+        For i = pointCount + 1 To 3
             LblPointNo(i).BackColor = System.Drawing.SystemColors.Control
             LblPointNo(i).Enabled = False
             TxtStdAw(i).Enabled = False
@@ -365,17 +363,17 @@ Public Class FrmCal_Aw
         Dim awval As Single
         Dim res(3) As Integer
         Dim i As Integer
-        Dim awdevice As Integer
-        Dim cal_awdevice As Integer
+        Dim calMode As Integer
+        Dim pointCount As Integer
 
-        awdevice = 0
-        If OptCalMode_Stability.Checked Then awdevice = 1
-        cal_awdevice = CboLineType.SelectedIndex + 1
+        calMode = 0
+        If OptCalMode_Stability.Checked Then calMode = 1
+        pointCount = CboLineType.SelectedIndex + 1
 
         Select Case mySampleStatus
             Case EnumSampleStatus.mcSAMPLE_NONE
                 awval = CSng(TxtStdAw(1).Text)
-                For i = 2 To cal_awdevice
+                For i = 2 To pointCount
                     ' Reference values must rise strictly from point 1 upward. An equal value is
                     ' rejected as well as a lower one.
                     If awval < CSng(TxtStdAw(i).Text) Then      ' not "<="
@@ -389,7 +387,7 @@ Public Class FrmCal_Aw
                 ' A line-type change made after the form was ready must reset the device
                 ' coefficients before sampling. If the reset fails, sampling does not start.
                 If myCoefsResetRequestFlag = True Then
-                    If Aw_CoefsReset(awdevice) = 0 Then
+                    If Aw_CoefsReset(calMode) = 0 Then
                         Exit Sub
                     Else
                         myCoefsResetRequestFlag = False
@@ -415,7 +413,7 @@ Public Class FrmCal_Aw
                 BtnFileSave.Enabled = False
                 BtnOK.Enabled = False
 
-                For i = 1 To cal_awdevice
+                For i = 1 To pointCount
                     Call DispMessage_Info_Point(i)
                     res(i - 1) = OnePoint_ManualSamplingProc(i)
                     Select Case res(i - 1)
@@ -432,7 +430,7 @@ Public Class FrmCal_Aw
                                 Case EnumSampleStatus.mcSAMPLE_FINISH
                                     ' Coefficients are only calculated after the last active
                                     ' point. Earlier points just move on to the next.
-                                    If i = cal_awdevice Then
+                                    If i = pointCount Then
                                         mySampleFinishFlag = True
                                         Call DispMessage_Finish_AllPoint()
 
@@ -481,14 +479,14 @@ Public Class FrmCal_Aw
     ''' breakpoint.
     ''' </summary>
     Private Sub Coefs_Cal()
-        Dim std_aw2 As Single
+        Dim aveStep As Single
         Dim i As Integer
-        Dim awdevice As Integer
+        Dim pointCount As Integer
         Dim data As String
 
-        awdevice = CboLineType.SelectedIndex + 1      ' ComboBox index starts from 0
+        pointCount = CboLineType.SelectedIndex + 1      ' ComboBox index starts from 0
 
-        For i = 1 To awdevice
+        For i = 1 To pointCount
             ' Std Aw value
             If IsNumeric(TxtStdAw(i).Text) Then
                 Aw_Std(i) = CSng(TxtStdAw(i).Text)
@@ -506,7 +504,7 @@ Public Class FrmCal_Aw
         Next
 
         ' saving to setdata
-        For i = 1 To awdevice
+        For i = 1 To pointCount
             SetData.StdAw(i) = Aw_Std(i)
         Next
         ' saving to registry
@@ -525,7 +523,7 @@ Public Class FrmCal_Aw
         ' Standard values and average values for each point
         FileSave_Add(My.Resources.TITLE_CALDATA_ITEM_TITLE)
 
-        For i = 1 To awdevice
+        For i = 1 To pointCount
             data = i.ToString & "," & Aw_Std(i).ToString("0.000") & "," & Aw_Ave(i).ToString("0.000")
             ' Result writing - file save
             FileSave_Add(data)
@@ -541,7 +539,7 @@ Public Class FrmCal_Aw
             AwCoefs(i).Aw = 1
         Next
 
-        If awdevice = 1 Then
+        If pointCount = 1 Then
             'when the number of sensors to calibrate one
             AwCoefs(1).a = Aw_Std(1) / Aw_Ave(1)
             AwCoefs(1).b = 0
@@ -551,18 +549,18 @@ Public Class FrmCal_Aw
             AwCoefs(2) = AwCoefs(1)
 
         Else
-            For i = 1 To awdevice - 1
-                std_aw2 = Aw_Ave(i + 1) - Aw_Ave(i)
-                If std_aw2 <> 0 Then
+            For i = 1 To pointCount - 1
+                aveStep = Aw_Ave(i + 1) - Aw_Ave(i)
+                If aveStep <> 0 Then
                     ' The last segment always gets breakpoint 1, so it covers every reading above
                     ' the previous breakpoint.
-                    If i = awdevice - 1 Then
+                    If i = pointCount - 1 Then
                         AwCoefs(i).Aw = 1
                     Else
                         AwCoefs(i).Aw = Aw_Ave(i + 1)
                     End If
                     ' Calcurate coefs a & b
-                    AwCoefs(i).a = (Aw_Std(i + 1) - Aw_Std(i)) / std_aw2
+                    AwCoefs(i).a = (Aw_Std(i + 1) - Aw_Std(i)) / aveStep
                     AwCoefs(i).b = Aw_Std(i) - AwCoefs(i).a * Aw_Ave(i)
 
                 End If
@@ -575,7 +573,7 @@ Public Class FrmCal_Aw
         FileSave_Add(My.Resources.TITLE_CALIB_COEFS)
 
         ' Calcuration result coefficients
-        If awdevice = 1 Then
+        If pointCount = 1 Then
             data = "a1" & "," & AwCoefs(1).a.ToString("0.00000")
             'Result writing
             CalResult_Add(data)
@@ -592,7 +590,7 @@ Public Class FrmCal_Aw
             ' Result writing - file save
             FileSave_Add(data)
         Else
-            For i = 1 To awdevice - 1
+            For i = 1 To pointCount - 1
                 'a
                 data = "a" & i.ToString & "," & AwCoefs(i).a.ToString("0.00000")
                 'Result writing
@@ -1091,10 +1089,10 @@ Public Class FrmCal_Aw
     ''' </summary>
     Private Function OnePoint_ManualSamplingProc(ByVal Index As Integer) As Integer
         Dim ret_code As EnumCOMM_RESPONSE
-        Dim awgroup As Single
+        Dim awReading As Single
         Dim awave As Single
         Dim i As Integer
-        Dim awdevice As Integer
+        Dim calMode As Integer
 
         Call Button_Disable_Start()
 
@@ -1112,8 +1110,8 @@ Public Class FrmCal_Aw
 
             myMeasureFlag = False
             mySampleTimeoutFlag = False
-            awdevice = 0                 ' Quick Cal Mode
-            If OptCalMode_Stability.Checked Then awdevice = 1
+            calMode = 0                 ' Quick Cal Mode
+            If OptCalMode_Stability.Checked Then calMode = 1
 
             ' Sample time set
             mySampleTime_Limit = UdSampleTime.Value * 60
@@ -1143,7 +1141,7 @@ Public Class FrmCal_Aw
                 Loop
                 myMeasureFlag = False
 
-                ret_code = Get_Aw(awdevice, awgroup)
+                ret_code = Get_Aw(calMode, awReading)
                 If ret_code = EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT Then
                     RetryCount += 1
                     If RetryCount >= 10 Then
@@ -1159,7 +1157,7 @@ Public Class FrmCal_Aw
             ' averages replace them.
             If mySampleStatus = EnumSampleStatus.mcSAMPLE_BUSY Then
                 For i = 0 To myAwSaveCount_Limit
-                    myAw(i) = awgroup
+                    myAw(i) = awReading
                 Next
 
                 Call Start_SampleTimer()                            ' Start sampling timer
@@ -1175,7 +1173,7 @@ Public Class FrmCal_Aw
                     RetryCount = 0
                     Do
                         Application.DoEvents()
-                        ret_code = Get_Aw(awdevice, awgroup)
+                        ret_code = Get_Aw(calMode, awReading)
 
                         Select Case ret_code
                             Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
@@ -1188,7 +1186,7 @@ Public Class FrmCal_Aw
                                 ' Twelve readings at the 500 ms measure tick make one average
                                 ' about every 6 s. That matches the 10 slots per minute of the
                                 ' ring buffer.
-                                myAwAve(myAwAveCount) = awgroup
+                                myAwAve(myAwAveCount) = awReading
                                 myAwAveCount += 1
                                 If myAwAveCount = 12 Then       ' Average Aw calcuration (12 point average)
                                     myAwAveCount = 0
@@ -1204,7 +1202,7 @@ Public Class FrmCal_Aw
                                     End If
                                 End If
 
-                                TxtAw(Index).Text = awgroup.ToString("0.000")
+                                TxtAw(Index).Text = awReading.ToString("0.000")
                                 Exit Do
 
                             Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
@@ -1224,7 +1222,7 @@ Public Class FrmCal_Aw
                         mySampleStatus = EnumSampleStatus.mcSAMPLE_ERROR_STOP
                     End If
 
-                    If awdevice = 0 Then
+                    If calMode = 0 Then
                         ' Quick Cal Mode
                         Disp_PrgBar(mySampleTime)
                         If mySampleTime >= mySampleTime_Limit Then

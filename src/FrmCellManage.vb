@@ -138,19 +138,19 @@ Public Class FrmCellManage
         Dim Index As Integer
 
         'Status 　Retry count
-        Const STATE_NET As Integer = 0
+        Const STATE_FAILED As Integer = 0
         Const STATE_DONE As Integer = 1
         Const STATE_CONTINUE As Integer = -1
-        Dim nCommDevice As Integer
+        Dim deviceCheck As Integer
 
         Call Button_Disable()
 
         'USBチェック
-        nCommDevice = Comm_DeviceCheck()
+        deviceCheck = Comm_DeviceCheck()
 
         ' The body runs only when Comm_DeviceCheck returns DEVICE_CHECK_OK, and Exit Do below ends
         ' it after one pass, so this works as a single If.
-        Do While nCommDevice = EnumDEVICE_CHECK.DEVICE_CHECK_OK
+        Do While deviceCheck = EnumDEVICE_CHECK.DEVICE_CHECK_OK
             '受感部データ初期化（表示項目を空欄にする）
             Call CellData_Init()
 
@@ -245,22 +245,22 @@ Public Class FrmCellManage
                             ' A reply with too few fields, a short text field or a non-numeric
                             ' value is an info error; the read ends with the flag still False.
                             Call DispMessage_Error_Info()
-                            result = STATE_NET
+                            result = STATE_FAILED
                         End Try
 
                     ' Value and EEPROM errors end the command without a message or retry; only
                     ' NOTACCEPT and a third timeout show one.
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE    'エラー応答（データエラー）
                         ' 何もしない
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM    'エラー応答（EEPROM 書込み）
                         ' 何もしない
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT    '拒否（前のコマンドを処理中）
                         Call DispMessage_Error_NotAccept()
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT    '応答なし リトライ
                         RetryCount += 1
@@ -269,11 +269,11 @@ Public Class FrmCellManage
                             'タイムアウトエラーメッセージ表示
                             Call DispMessage_Error_CommTimeout()
                             'DONE
-                            result = STATE_NET
+                            result = STATE_FAILED
                         End If
                     Case Else
                         'DONE
-                        result = STATE_NET
+                        result = STATE_FAILED
                 End Select
             Loop While result = STATE_CONTINUE
             Exit Do
@@ -292,19 +292,19 @@ Public Class FrmCellManage
     Private Sub BtnCellSave_Click(sender As Object, e As EventArgs) Handles BtnCellSave.Click
 
         Dim result As Integer
-        Dim nCommDevice As Integer
+        Dim deviceCheck As Integer
 
         'Status 　Retry count
-        Const STATE_NET As Integer = 0
+        Const STATE_FAILED As Integer = 0
         Const STATE_DONE As Integer = 1
         Const STATE_CONTINUE As Integer = -1
 
         Call Button_Disable()
 
         'USBチェック
-        nCommDevice = Comm_DeviceCheck()
+        deviceCheck = Comm_DeviceCheck()
 
-        Do While nCommDevice = EnumDEVICE_CHECK.DEVICE_CHECK_OK
+        Do While deviceCheck = EnumDEVICE_CHECK.DEVICE_CHECK_OK
 
             RetryCount = 0
 
@@ -331,15 +331,15 @@ Public Class FrmCellManage
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE    'エラー応答（データエラー）
                         ' 何もしない
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM    'エラー応答（EEPROM 書込み）
                         ' 何もしない
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT    '拒否（前のコマンドを処理中）
                         Call DispMessage_Error_NotAccept()
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT    '応答なし リトライ
                         RetryCount += 1
@@ -347,11 +347,11 @@ Public Class FrmCellManage
                             'タイムアウトエラーメッセージ表示
                             Call DispMessage_Error_CommTimeout()
                             'DONE
-                            result = STATE_NET
+                            result = STATE_FAILED
                         End If
                     Case Else
                         'DONE
-                        result = STATE_NET
+                        result = STATE_FAILED
                 End Select
             Loop While result = STATE_CONTINUE
             Exit Do
@@ -397,19 +397,19 @@ Public Class FrmCellManage
     Private Sub BtnCellInitExec_Click(sender As Object, e As EventArgs) Handles BtnCellInitExec.Click
 
         Dim result As Integer
-        Dim nCommDevice As Integer
+        Dim deviceCheck As Integer
 
         'Status 　Retry count
-        Const STATE_NET As Integer = 0
+        Const STATE_FAILED As Integer = 0
         Const STATE_DONE As Integer = 1
         Const STATE_CONTINUE As Integer = -1
 
         Call Button_Disable()
 
         'USBチェック
-        nCommDevice = Comm_DeviceCheck()
+        deviceCheck = Comm_DeviceCheck()
 
-        Do While nCommDevice = EnumDEVICE_CHECK.DEVICE_CHECK_OK
+        Do While deviceCheck = EnumDEVICE_CHECK.DEVICE_CHECK_OK
             RetryCount = 0
             result = STATE_CONTINUE
             Do
@@ -435,15 +435,15 @@ Public Class FrmCellManage
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE    'エラー応答（データエラー）
                         ' 何もしない
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM    'エラー応答（EEPROM 書込み）
                         ' 何もしない
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT    '拒否（前のコマンドを処理中）
                         Call DispMessage_Error_NotAccept()
-                        result = STATE_NET
+                        result = STATE_FAILED
 
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT    '応答なし リトライ
                         RetryCount += 1
@@ -451,12 +451,12 @@ Public Class FrmCellManage
                             'タイムアウトエラーメッセージ表示
                             Call DispMessage_Error_CommTimeout()
                             'DONE
-                            result = STATE_NET
+                            result = STATE_FAILED
                         End If
 
                     Case Else
                         'DONE
-                        result = STATE_NET
+                        result = STATE_FAILED
                 End Select
             Loop While result = STATE_CONTINUE
             Exit Do

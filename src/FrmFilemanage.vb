@@ -420,19 +420,19 @@ Public Class FrmFilemanage
     Dim toolStr As ToolStrip = TryCast(prtPreView.Controls(1), ToolStrip)
     If toolStr Is Nothing Then Exit Sub
     ' 先頭の印刷ボタンを同じアイコンのボタンに置き換える
-    Dim betsuImage As Image = toolStr.Items(0).Image
-    Dim betsuButton As ToolStripButton = New ToolStripButton() _
+    Dim printerSelectImage As Image = toolStr.Items(0).Image
+    Dim printerSelectButton As ToolStripButton = New ToolStripButton() _
       With {.DisplayStyle = ToolStripItemDisplayStyle.Image, _
-      .Image = betsuImage, _
+      .Image = printerSelectImage, _
       .ImageTransparentColor = Color.Magenta, _
       .Name = "ToolStripButton1", _
       .Size = New System.Drawing.Size(23, 22), _
       .Text = My.Resources.TITLE_PRINTER_SELECT}
 
     toolStr.Items.RemoveAt(0)
-    toolStr.Items.Insert(0, betsuButton)
+    toolStr.Items.Insert(0, printerSelectButton)
     ' 置き換えたボタンがクリックされた時の処理
-    AddHandler betsuButton.Click, AddressOf Print_Start
+    AddHandler printerSelectButton.Click, AddressOf Print_Start
   End Sub
 
   '***************************************************************************************

@@ -59,18 +59,18 @@ Public Class FrmMain
     ''' when none does or the collection is empty.
     ''' </summary>
     Private Function CheckOSVersion_Japanese() As Boolean
-        Dim OsList As Boolean = False
+        Dim isJapanese As Boolean = False
         Dim objMng As New System.Management.ManagementClass("Win32_OperatingSystem")
         Dim coll As Management.ManagementObjectCollection = objMng.GetInstances
         For Each objResult As Management.ManagementObject In coll
 
             If objResult("OSLanguage") = "1041" Then
-                OsList = True
+                isJapanese = True
                 Exit For
             End If
 
         Next
-        Return OsList
+        Return isJapanese
     End Function
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -324,7 +324,7 @@ Public Class FrmMain
     End Sub
 
     ' オプションボタン「安定性優先」チェック切り替え
-    Private Sub OptMeasureMode_Timer_CheckedChanged(sender As Object, e As EventArgs) Handles OptMeasureMode_Stability.CheckedChanged
+    Private Sub OptMeasureMode_Stability_CheckedChanged(sender As Object, e As EventArgs) Handles OptMeasureMode_Stability.CheckedChanged
         If OptMeasureMode_Stability.Checked Then
             LblMeasureMode_JudgeTimeTitle.Enabled = True
             UdJudgeTime.Enabled = True
@@ -339,7 +339,7 @@ Public Class FrmMain
     End Sub
 
     ' 測定モード時間が変わった場合の処理
-    Private Sub UdMeasureTime_ValueChanged(sender As Object, e As EventArgs) Handles UdJudgeTime.ValueChanged
+    Private Sub UdJudgeTime_ValueChanged(sender As Object, e As EventArgs) Handles UdJudgeTime.ValueChanged
         Dim maximumvalue As Integer
 
         ' Judge time × 60 gives the log interval limit in seconds: 5 gives 300 and 30 gives 1800,
@@ -1232,23 +1232,21 @@ Public Class FrmMain
     ''' </summary>
     Private Function SetLogData(ByVal dt As String) As Integer
         Dim i As Integer
-        Dim updata() As String
+        Dim fields() As String
         Dim MaxNo As Integer
-        Dim dmy As String
-        Dim ServerDateTime As DateTime
+        Dim RecordDateTime As DateTime
 
         ' Record times are rebuilt from the file's start time. The first record gets that time and
         ' each next record adds LogInterval seconds, so with an interval of 10 the third record is
         ' 20 s after the start.
-        ServerDateTime = New DateTime(LogFileInfo.LogFileData.MeasureDateTime.Ticks)
+        RecordDateTime = New DateTime(LogFileInfo.LogFileData.MeasureDateTime.Ticks)
 
-        updata = dt.Split(",")
+        fields = dt.Split(",")
 
-        MaxNo = UBound(updata)
-        dmy = updata(MaxNo)
+        MaxNo = UBound(fields)
         ' The last field loses its final four characters before parsing. A last field shorter than
         ' four characters throws here, outside the Try.
-        updata(MaxNo) = dmy.Substring(0, Len(dmy) - 4)
+        fields(MaxNo) = fields(MaxNo).Substring(0, Len(fields(MaxNo)) - 4)
 
         Try
             LogDataGetCount = 0
@@ -1260,14 +1258,14 @@ Public Class FrmMain
                 LogDataGetCount = LogDataGetCount + 1
 
                 With MeasureData(i)
-                    .MeasureDateTime = ServerDateTime
+                    .MeasureDateTime = RecordDateTime
 
-                    .CellAw = CSng(updata(i * 4 + 1)) / 1000
-                    .CellTemp = CSng(updata(i * 4 + 2)) / 10
-                    .Temp = CSng(updata(i * 4 + 3)) / 10
-                    .Humi = CSng(updata(i * 4 + 4)) / 10
+                    .CellAw = CSng(fields(i * 4 + 1)) / 1000
+                    .CellTemp = CSng(fields(i * 4 + 2)) / 10
+                    .Temp = CSng(fields(i * 4 + 3)) / 10
+                    .Humi = CSng(fields(i * 4 + 4)) / 10
 
-                    ServerDateTime = ServerDateTime.AddSeconds(LogFileInfo.LogFileData.LogInterval)
+                    RecordDateTime = RecordDateTime.AddSeconds(LogFileInfo.LogFileData.LogInterval)
                 End With
 
                 PrgDataGetCount.Value = LogDataGetCount

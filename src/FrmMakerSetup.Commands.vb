@@ -199,57 +199,57 @@ Exit_STABILITY_ADJ_SET:
         '引数:なし
         '戻値:True - 書込み成功，False - 書込み失敗
 
-        Dim TempResponse As Integer
-        Dim TempInteger As Integer
+        Dim response As Integer
+        Dim result As Integer
         Dim CommRx As String
 
         If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
-            TempInteger = False
+            result = False
             GoTo Exit_WCA
         End If
 
         RetryCount = 0
         ' -1 keeps the loop running. Every exit sets 1 for success or False (0) for failure, so
         ' success is 1 rather than the VB True value of -1. Callers should test for nonzero.
-        TempInteger = -1
+        result = -1
 
         Do
             Application.DoEvents()
             CommRx = ""
-            TempResponse = Comm_WCA(MakerSetData.CalCoefsAlarm_Min, MakerSetData.CalCoefsAlarm_Max, CommRx)
-            Select Case TempResponse
+            response = Comm_WCA(MakerSetData.CalCoefsAlarm_Min, MakerSetData.CalCoefsAlarm_Max, CommRx)
+            Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
-                    TempInteger = 1
-                    DispMessage_Finish_MakerSetup_Set_CalCoefsAlarm(TempInteger)
+                    result = 1
+                    DispMessage_Finish_MakerSetup_Set_CalCoefsAlarm(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_CalCoefsAlarm(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_CalCoefsAlarm(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     DispMessage_Error_NotAccept()
-                    TempInteger = False
+                    result = False
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_CalCoefsAlarm(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_CalCoefsAlarm(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     ' Only timeouts are retried, and the third timeout in a row ends the loop with
                     ' failure. Any other response ends it after a single attempt.
                     RetryCount = RetryCount + 1
                     If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
-                        TempInteger = False
+                        result = False
                     End If
                 ' An unknown response fails without showing a message.
                 Case Else
-                    TempInteger = False
+                    result = False
             End Select
 
-        Loop While TempInteger = -1
+        Loop While result = -1
 
 Exit_WCA:
         ' Every path reaches this point, including a failed device check, so the device is closed
         ' however the exchange ends.
         Usb_DeviceClose()
-        MakerSetup_Set_CalCoefsAlarm = TempInteger
+        MakerSetup_Set_CalCoefsAlarm = result
 
     End Function
 
@@ -258,50 +258,50 @@ Exit_WCA:
         '引数:なし
         '戻値:True - 書込み成功，False - 書込み失敗
 
-        Dim TempResponse As Integer
-        Dim TempInteger As Integer
+        Dim response As Integer
+        Dim result As Integer
         Dim CommRx As String
 
         If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
-            TempInteger = False
+            result = False
             GoTo Exit_WCT
         End If
 
         RetryCount = 0
-        TempInteger = -1
+        result = -1
 
         Do
             Application.DoEvents()
             CommRx = ""
-            TempResponse = Comm_WCT(MakerSetData.CellTempMonitorRange, CommRx)
-            Select Case TempResponse
+            response = Comm_WCT(MakerSetData.CellTempMonitorRange, CommRx)
+            Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
-                    TempInteger = 1
-                    DispMessage_Finish_MakerSetup_Set_CellTempMonitorRange(TempInteger)
+                    result = 1
+                    DispMessage_Finish_MakerSetup_Set_CellTempMonitorRange(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_CellTempMonitorRange(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_CellTempMonitorRange(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     DispMessage_Error_NotAccept()
-                    TempInteger = False
+                    result = False
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_CellTempMonitorRange(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_CellTempMonitorRange(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
                     If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
-                        TempInteger = False
+                        result = False
                     End If
                 Case Else
-                    TempInteger = False
+                    result = False
             End Select
 
-        Loop While TempInteger = -1
+        Loop While result = -1
 
 Exit_WCT:
         Usb_DeviceClose()
-        MakerSetup_Set_CellTempMonitorRange = TempInteger
+        MakerSetup_Set_CellTempMonitorRange = result
 
     End Function
 
@@ -310,25 +310,25 @@ Exit_WCT:
                                              ByRef StabilityLineType As Integer, ByRef StabilityCoefs() As AwAdjustCoefs_t) As Integer
         '戻値:True - 読込み成功，False - 読込み失敗
 
-        Dim TempResponse As Integer
-        Dim TempInteger As Integer
+        Dim response As Integer
+        Dim result As Integer
         Dim i As Integer
         Dim CommRx As String
         Dim str_rx() As String
 
         If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
-            TempInteger = False
+            result = False
             GoTo Exit_RNA
         End If
 
         RetryCount = 0
-        TempInteger = -1
+        result = -1
 
         Do
             Application.DoEvents()
             CommRx = ""
-            TempResponse = Comm_RNA(CommRx)
-            Select Case TempResponse
+            response = Comm_RNA(CommRx)
+            Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
                     ' The reply is comma-separated. Field 1 is the line type, then five groups of
                     ' three fields (Aw, a, b) start at field 2, so at least 17 fields are needed.
@@ -345,38 +345,38 @@ Exit_WCT:
                     Next
                     ' No message is shown for the quick read alone; the finish message comes after
                     ' the stability read.
-                    TempInteger = 1
+                    result = 1
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Get_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Get_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     DispMessage_Error_NotAccept()
-                    TempInteger = False
+                    result = False
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Get_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Get_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
                     If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
-                        TempInteger = False
+                        result = False
                     End If
                 Case Else
-                    TempInteger = False
+                    result = False
             End Select
 
-        Loop While TempInteger = -1
+        Loop While result = -1
 
         ' Stability coefficients are read only if the quick read succeeded. If this second read
         ' fails, the quick arrays already hold the values just read.
-        If TempInteger <> 0 Then
+        If result <> 0 Then
             RetryCount = 0
-            TempInteger = -1
+            result = -1
             Do
                 Application.DoEvents()
                 CommRx = ""
-                TempResponse = Comm_RTA(CommRx)
-                Select Case TempResponse
+                response = Comm_RTA(CommRx)
+                Select Case response
                     Case EnumCOMM_RESPONSE.COMM_RES_OK
                         str_rx = CommRx.Split(","c)
                         StabilityLineType = CInt(str_rx(1))
@@ -385,33 +385,33 @@ Exit_WCT:
                             StabilityCoefs(i).a = CSng(str_rx(i * 3 + 3)) / 100000.0F
                             StabilityCoefs(i).b = CSng(str_rx(i * 3 + 4).Substring(0, 8)) / 100000.0F
                         Next
-                        TempInteger = 1
-                        DispMessage_Finish_MakerSetup_Get_AwAdjust(TempInteger)
+                        result = 1
+                        DispMessage_Finish_MakerSetup_Get_AwAdjust(result)
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                        TempInteger = False
-                        DispMessage_Finish_MakerSetup_Get_AwAdjust(TempInteger)
+                        result = False
+                        DispMessage_Finish_MakerSetup_Get_AwAdjust(result)
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                         DispMessage_Error_NotAccept()
-                        TempInteger = False
+                        result = False
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                        TempInteger = False
-                        DispMessage_Finish_MakerSetup_Get_AwAdjust(TempInteger)
+                        result = False
+                        DispMessage_Finish_MakerSetup_Get_AwAdjust(result)
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         RetryCount = RetryCount + 1
                         If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_CommTimeout()
-                            TempInteger = False
+                            result = False
                         End If
                     Case Else
-                        TempInteger = False
+                        result = False
                 End Select
 
-            Loop While TempInteger = -1
+            Loop While result = -1
         End If
 
 Exit_RNA:
         Usb_DeviceClose()
-        MakerSetup_Get_AwAdjust = TempInteger
+        MakerSetup_Get_AwAdjust = result
 
     End Function
 
@@ -420,86 +420,86 @@ Exit_RNA:
                                              ByVal StabilityLineType As Integer, ByVal StabilityCoefs() As AwAdjustCoefs_t) As Integer
         '戻値:True - 書込み成功，False - 書込み失敗
 
-        Dim TempResponse As Integer
-        Dim TempInteger As Integer
+        Dim response As Integer
+        Dim result As Integer
         Dim CommRx As String
 
         If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
-            TempInteger = False
+            result = False
             GoTo Exit_WNA
         End If
 
         RetryCount = 0
-        TempInteger = -1
+        result = -1
 
         Do
             Application.DoEvents()
             CommRx = ""
-            TempResponse = Comm_WNA(QuickLineType, QuickCoefs, CommRx)
-            Select Case TempResponse
+            response = Comm_WNA(QuickLineType, QuickCoefs, CommRx)
+            Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
                     ' No message on quick success alone; the single finish message comes after the
                     ' stability write.
-                    TempInteger = 1
+                    result = 1
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     DispMessage_Error_NotAccept()
-                    TempInteger = False
+                    result = False
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
                     If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
-                        TempInteger = False
+                        result = False
                     End If
                 Case Else
-                    TempInteger = False
+                    result = False
             End Select
 
-        Loop While TempInteger = -1
+        Loop While result = -1
 
         ' The stability write happens only after the quick write succeeded. If it then fails, the
         ' quick values are already on the instrument.
-        If TempInteger <> 0 Then
+        If result <> 0 Then
             RetryCount = 0
-            TempInteger = -1
+            result = -1
             Do
                 Application.DoEvents()
                 CommRx = ""
-                TempResponse = Comm_WTA(StabilityLineType, StabilityCoefs, CommRx)
-                Select Case TempResponse
+                response = Comm_WTA(StabilityLineType, StabilityCoefs, CommRx)
+                Select Case response
                     Case EnumCOMM_RESPONSE.COMM_RES_OK
-                        TempInteger = 1
-                        DispMessage_Finish_MakerSetup_Set_AwAdjust(TempInteger)
+                        result = 1
+                        DispMessage_Finish_MakerSetup_Set_AwAdjust(result)
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                        TempInteger = False
-                        DispMessage_Finish_MakerSetup_Set_AwAdjust(TempInteger)
+                        result = False
+                        DispMessage_Finish_MakerSetup_Set_AwAdjust(result)
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                         DispMessage_Error_NotAccept()
-                        TempInteger = False
+                        result = False
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                        TempInteger = False
-                        DispMessage_Finish_MakerSetup_Set_AwAdjust(TempInteger)
+                        result = False
+                        DispMessage_Finish_MakerSetup_Set_AwAdjust(result)
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         RetryCount = RetryCount + 1
                         If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_CommTimeout()
-                            TempInteger = False
+                            result = False
                         End If
                     Case Else
-                        TempInteger = False
+                        result = False
                 End Select
 
-            Loop While TempInteger = -1
+            Loop While result = -1
         End If
 
 Exit_WNA:
         Usb_DeviceClose()
-        MakerSetup_Set_AwAdjust = TempInteger
+        MakerSetup_Set_AwAdjust = result
 
     End Function
 
@@ -507,50 +507,50 @@ Exit_WNA:
     Private Function MakerSetup_Set_QuickMode_AwAdjust(ByVal linetype As Integer, ByRef coefs() As AwAdjustCoefs_t) As Integer
         '戻値:True - 書込み成功，False - 書込み失敗
 
-        Dim TempResponse As Integer
-        Dim TempInteger As Integer
+        Dim response As Integer
+        Dim result As Integer
         Dim CommRx As String
 
         If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
-            TempInteger = False
+            result = False
             GoTo Exit_WNA
         End If
 
         RetryCount = 0
-        TempInteger = -1
+        result = -1
 
         Do
             Application.DoEvents()
             CommRx = ""
-            TempResponse = Comm_WNA(linetype, coefs, CommRx)
-            Select Case TempResponse
+            response = Comm_WNA(linetype, coefs, CommRx)
+            Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
-                    TempInteger = 1
-                    DispMessage_Finish_MakerSetup_Set_QuickMode_AwAdjust(TempInteger)
+                    result = 1
+                    DispMessage_Finish_MakerSetup_Set_QuickMode_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_QuickMode_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_QuickMode_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     DispMessage_Error_NotAccept()
-                    TempInteger = False
+                    result = False
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_QuickMode_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_QuickMode_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
                     If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
-                        TempInteger = False
+                        result = False
                     End If
                 Case Else
-                    TempInteger = False
+                    result = False
             End Select
 
-        Loop While TempInteger = -1
+        Loop While result = -1
 
 Exit_WNA:
         Usb_DeviceClose()
-        MakerSetup_Set_QuickMode_AwAdjust = TempInteger
+        MakerSetup_Set_QuickMode_AwAdjust = result
 
     End Function
 
@@ -558,51 +558,51 @@ Exit_WNA:
     Private Function MakerSetup_Set_StabilityMode_AwAdjust(ByVal linetype As Integer, ByRef coefs() As AwAdjustCoefs_t) As Integer
         '戻値:True - 書込み成功，False - 書込み失敗
 
-        Dim TempResponse As Integer
-        Dim TempInteger As Integer
+        Dim response As Integer
+        Dim result As Integer
         Dim CommRx As String
 
         If Comm_DeviceCheck() <> EnumDEVICE_CHECK.DEVICE_CHECK_OK Then
-            TempInteger = False
+            result = False
             GoTo Exit_WNA
         End If
 
         RetryCount = 0
-        TempInteger = -1
+        result = -1
 
         Do
             Application.DoEvents()
             CommRx = ""
-            TempResponse = Comm_WTA(linetype, coefs, CommRx)
-            Select Case TempResponse
+            response = Comm_WTA(linetype, coefs, CommRx)
+            Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
-                    TempInteger = 1
-                    DispMessage_Finish_MakerSetup_Set_StabilityMode_AwAdjust(TempInteger)
+                    result = 1
+                    DispMessage_Finish_MakerSetup_Set_StabilityMode_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_VALUE
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_StabilityMode_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_StabilityMode_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     DispMessage_Error_NotAccept()
-                    TempInteger = False
+                    result = False
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_EEPROM
-                    TempInteger = False
-                    DispMessage_Finish_MakerSetup_Set_StabilityMode_AwAdjust(TempInteger)
+                    result = False
+                    DispMessage_Finish_MakerSetup_Set_StabilityMode_AwAdjust(result)
                 Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                     RetryCount = RetryCount + 1
                     If RetryCount >= RETRY_MAX Then
                         DispMessage_Error_CommTimeout()
-                        TempInteger = False
+                        result = False
                     End If
                 Case Else
-                    TempInteger = False
+                    result = False
             End Select
 
-        Loop While TempInteger = -1
+        Loop While result = -1
 
         Usb_DeviceClose()
 
 Exit_WNA:
-        MakerSetup_Set_StabilityMode_AwAdjust = TempInteger
+        MakerSetup_Set_StabilityMode_AwAdjust = result
 
     End Function
 

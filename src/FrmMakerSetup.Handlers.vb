@@ -2,7 +2,7 @@ Partial Public Class FrmMakerSetup
 	Inherits System.Windows.Forms.Form
 
 
-	Private Sub FrmMaker_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub FrmMakerSetup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		' Six points and five segments per line type, as the handlers index them.
 		ReDim QuickMode(5), QuickModeCoefs(4), StabilityMode(5), StabilityModeCoefs(4)
 

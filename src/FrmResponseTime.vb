@@ -368,7 +368,7 @@ Public Class FrmResponseTime
         Dim comm_ret As EnumCOMM_RESPONSE   '温湿度センサーセルドーター状態取得結果 
         Dim recv_str As String = ""         '受信文字列 
         Dim recv_params() As String         '受信文字列分割用配列
-        Dim milli_unit As Single
+        Dim scaled_value As Single
 
         'RMMコマンド発行：温湿度センサーセルドーター測定値要求(T-RMM)
         comm_ret = Comm_RMM(mode, recv_str)
@@ -384,24 +384,24 @@ Public Class FrmResponseTime
             comm_ret = recv_params(0).Substring(1, 1)
 
             'Aw
-            milli_unit = recv_params(1)
+            scaled_value = recv_params(1)
             ' The reply is in thousandths, for example 750 becomes 0.750.
-            myAw = milli_unit / 1000
+            myAw = scaled_value / 1000
 
             'CellTemp
-            milli_unit = recv_params(2)
+            scaled_value = recv_params(2)
             ' The reply is in tenths, for example 253 becomes 25.3.
-            myCellTemp = milli_unit / 10
+            myCellTemp = scaled_value / 10
 
             'Temp
-            milli_unit = recv_params(3)
-            myTemp = milli_unit / 10
+            scaled_value = recv_params(3)
+            myTemp = scaled_value / 10
 
             'Humi
-            milli_unit = recv_params(4).Substring(0, 4)
+            scaled_value = recv_params(4).Substring(0, 4)
             ' Only the first four characters of the last field are read, so that field must hold
             ' at least four characters or Substring throws.
-            myHumi = milli_unit / 10
+            myHumi = scaled_value / 10
         End If
 
         ' On a good exchange this is the code parsed from the reply's first field, not the result

@@ -145,7 +145,7 @@ Module modConst
     Public Const LIMIT_MEASURE_LOCATION_LENGTH As Integer = 46  '測定場所
     Public Const LIMIT_MEASURE_COMPANY_LENGTH As Integer = 46   '測定会社
     Public Const LIMIT_PERSON_LENGTH As Integer = 46            '記録者
-    Public Const LIMIT_COMMECT_LENGTH As Integer = 400          '備考
+    Public Const LIMIT_COMMENT_LENGTH As Integer = 400          '備考
 
     '各単位文字
     Public Const EDIT_VALUE_AW_MIN As Integer = 0               'Awパラメータ最小

@@ -96,8 +96,8 @@ Module modRegistry
 
     Public Sub Reg_Load_OperatorInfo()
         Dim i As Short
-        Dim strName As String
-        Dim strIndex As String
+        Dim keyName As String
+        Dim operatorName As String
 
         With OperatorInfo
 
@@ -106,14 +106,14 @@ Module modRegistry
             .OperatorRegCount = CShort(GetSetting(APP_NAME, "SYSTEM", "OperatorRegCount", "0"))
             .OperatorNames = New Collection
             For i = 1 To .OperatorRegCount
-                strName = "Operator" & i.ToString
-                strIndex = GetSetting(APP_NAME, "SYSTEM", strName, "")
+                keyName = "Operator" & i.ToString
+                operatorName = GetSetting(APP_NAME, "SYSTEM", keyName, "")
                 ' Loading stops at the first gap, so entries after a missing one are lost until
                 ' they are saved again.
-                If strIndex = "" Then Exit For
+                If operatorName = "" Then Exit For
                 ' An entry that fails IsAscNum is skipped but the loop goes on, so the collection
                 ' can end up shorter than OperatorRegCount.
-                If IsAscNum(strIndex) Then .OperatorNames.Add(strIndex)
+                If IsAscNum(operatorName) Then .OperatorNames.Add(operatorName)
             Next i
             .LastOperator = GetSetting(APP_NAME, "SYSTEM", "LastOperator", "")
             ' A last operator that fails IsAscNum is cleared rather than kept.
@@ -130,7 +130,7 @@ Module modRegistry
     ''' </summary>
     Public Sub Reg_Save_OperatorInfo()
         Dim i As Short
-        Dim strName As String
+        Dim keyName As String
 
         With OperatorInfo
             ' The count comes from the collection, not from the loaded value, so skipped or
@@ -138,8 +138,8 @@ Module modRegistry
             .OperatorRegCount = CShort(.OperatorNames.Count)
             ' Collection items are 1-based, which matches the key numbering.
             For i = 1 To CShort(.OperatorNames.Count)
-                strName = "Operator" & i.ToString
-                SaveSetting(APP_NAME, "SYSTEM", strName, CStr(.OperatorNames.Item(i)))
+                keyName = "Operator" & i.ToString
+                SaveSetting(APP_NAME, "SYSTEM", keyName, CStr(.OperatorNames.Item(i)))
             Next i
             SaveSetting(APP_NAME, "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
             SaveSetting(APP_NAME, "SYSTEM", "LastOperator", .LastOperator.ToString)
@@ -196,18 +196,18 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_Aw_LineType()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "Aw_LineType"
-        SetData.Aw_LineType = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "0"))
+        keyName = "Aw_LineType"
+        SetData.Aw_LineType = CInt(GetSetting(APP_NAME, "SYSTEM", keyName, "0"))
 
     End Sub
 
     Public Sub Reg_Save_Aw_LineType()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "Aw_LineType"
-        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.Aw_LineType.ToString)
+        keyName = "Aw_LineType"
+        SaveSetting(APP_NAME, "SYSTEM", keyName, SetData.Aw_LineType.ToString)
 
     End Sub
 
@@ -219,25 +219,25 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_StdAw()
-        Dim strTmp As String
+        Dim keyName As String
         Dim i As Short
 
         For i = 1 To 3
-            strTmp = "StdAw" & i.ToString
+            keyName = "StdAw" & i.ToString
             ' The default is the value already in SetData.StdAw, so whatever StdAw holds before
             ' this call is kept when the key is missing. Indices run from 1 to 3.
-            SetData.StdAw(i) = CSng(GetSetting(APP_NAME, "SYSTEM", strTmp, SetData.StdAw(i).ToString))
+            SetData.StdAw(i) = CSng(GetSetting(APP_NAME, "SYSTEM", keyName, SetData.StdAw(i).ToString))
         Next i
 
     End Sub
 
     Public Sub Reg_Save_StdAw()
-        Dim strTmp As String
+        Dim keyName As String
         Dim i As Short
 
         For i = 1 To 3
-            strTmp = "StdAw" & i.ToString
-            SaveSetting(APP_NAME, "SYSTEM", strTmp, CStr(SetData.StdAw(i).ToString))
+            keyName = "StdAw" & i.ToString
+            SaveSetting(APP_NAME, "SYSTEM", keyName, CStr(SetData.StdAw(i).ToString))
         Next i
 
     End Sub
@@ -250,22 +250,22 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_CalMode()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "CalMode"
-        SetData.CalMode = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "1"))
-        strTmp = "StabilityModeCondition"
-        SetData.StabilityModeCondition = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "0"))
+        keyName = "CalMode"
+        SetData.CalMode = CInt(GetSetting(APP_NAME, "SYSTEM", keyName, "1"))
+        keyName = "StabilityModeCondition"
+        SetData.StabilityModeCondition = CInt(GetSetting(APP_NAME, "SYSTEM", keyName, "0"))
 
     End Sub
 
     Public Sub Reg_Save_CalMode()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "CalMode"
-        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.CalMode.ToString)
-        strTmp = "StabilityModeCondition"
-        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.StabilityModeCondition.ToString)
+        keyName = "CalMode"
+        SaveSetting(APP_NAME, "SYSTEM", keyName, SetData.CalMode.ToString)
+        keyName = "StabilityModeCondition"
+        SaveSetting(APP_NAME, "SYSTEM", keyName, SetData.StabilityModeCondition.ToString)
 
     End Sub
 
@@ -277,18 +277,18 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_SampleTime()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "SampleTime"
-        SetData.SampleTime = CInt(GetSetting(APP_NAME, "SYSTEM", strTmp, "30"))
+        keyName = "SampleTime"
+        SetData.SampleTime = CInt(GetSetting(APP_NAME, "SYSTEM", keyName, "30"))
 
     End Sub
 
     Public Sub Reg_Save_SampleTime()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "SampleTime"
-        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.SampleTime.ToString)
+        keyName = "SampleTime"
+        SaveSetting(APP_NAME, "SYSTEM", keyName, SetData.SampleTime.ToString)
 
     End Sub
 
@@ -300,21 +300,21 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_SerialNo()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "SerialNo"
+        keyName = "SerialNo"
         ' A stored value that is not a whole number makes CLng throw.
-        SetData.SerialNo = CLng(GetSetting(APP_NAME, "SYSTEM", strTmp, "0"))
+        SetData.SerialNo = CLng(GetSetting(APP_NAME, "SYSTEM", keyName, "0"))
 
     End Sub
 
     Public Sub Reg_Save_SerialNo()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "SerialNo"
+        keyName = "SerialNo"
         ' Zero-padded to six digits, so 42 is stored as "000042" and reads back as 42. Values
         ' above 999999 keep all their digits.
-        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.SerialNo.ToString(SERIAL_NO_FORMAT))
+        SaveSetting(APP_NAME, "SYSTEM", keyName, SetData.SerialNo.ToString(SERIAL_NO_FORMAT))
 
     End Sub
 
@@ -335,67 +335,67 @@ Module modRegistry
     ''' Maker settings live in their own "MakerSetup" section, not in "SYSTEM".
     ''' </summary>
     Public Sub Reg_Load_MakerSetup_CalCoefsAlarm()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        MakerSetData.CalCoefsAlarm_Min = CSng(GetSetting(APP_NAME, strTmp, "CalCoefsAlarm_Min", "0.500"))
-        MakerSetData.CalCoefsAlarm_Max = CSng(GetSetting(APP_NAME, strTmp, "CalCoefsAlarm_Max", "2.000"))
+        section = "MakerSetup"
+        MakerSetData.CalCoefsAlarm_Min = CSng(GetSetting(APP_NAME, section, "CalCoefsAlarm_Min", "0.500"))
+        MakerSetData.CalCoefsAlarm_Max = CSng(GetSetting(APP_NAME, section, "CalCoefsAlarm_Max", "2.000"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_CellTempMonitor()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        MakerSetData.CellTempMonitorRange = CSng(GetSetting(APP_NAME, strTmp, "CellTempMonitorRange", "1.0"))
+        section = "MakerSetup"
+        MakerSetData.CellTempMonitorRange = CSng(GetSetting(APP_NAME, section, "CellTempMonitorRange", "1.0"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_AwDispDigit()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        MakerSetData.AwDispDigit = CInt(GetSetting(APP_NAME, strTmp, "AwDispDigit", "1"))
+        section = "MakerSetup"
+        MakerSetData.AwDispDigit = CInt(GetSetting(APP_NAME, section, "AwDispDigit", "1"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_AwAdjust_QuickMode()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        MakerSetData.AwAdjust_QuickMode_LineType = CInt(GetSetting(APP_NAME, strTmp, "QuickMode_LineType", "0"))
+        section = "MakerSetup"
+        MakerSetData.AwAdjust_QuickMode_LineType = CInt(GetSetting(APP_NAME, section, "QuickMode_LineType", "0"))
         ' Indices 0 to 5 are written directly, so the array must have at least six elements before
         ' this runs.
-        MakerSetData.AwAdjust_QuickMode_Aw(0) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_0", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(1) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_1", "1.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(2) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_2", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(3) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_3", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(4) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_4", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Aw(5) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Aw_5", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(0) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_0", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(1) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_1", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(2) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_2", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(3) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_3", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(4) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_4", "0.0"))
-        MakerSetData.AwAdjust_QuickMode_Adjust(5) = CSng(GetSetting(APP_NAME, strTmp, "QuickMode_Adjust_5", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(0) = CSng(GetSetting(APP_NAME, section, "QuickMode_Aw_0", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(1) = CSng(GetSetting(APP_NAME, section, "QuickMode_Aw_1", "1.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(2) = CSng(GetSetting(APP_NAME, section, "QuickMode_Aw_2", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(3) = CSng(GetSetting(APP_NAME, section, "QuickMode_Aw_3", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(4) = CSng(GetSetting(APP_NAME, section, "QuickMode_Aw_4", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Aw(5) = CSng(GetSetting(APP_NAME, section, "QuickMode_Aw_5", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(0) = CSng(GetSetting(APP_NAME, section, "QuickMode_Adjust_0", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(1) = CSng(GetSetting(APP_NAME, section, "QuickMode_Adjust_1", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(2) = CSng(GetSetting(APP_NAME, section, "QuickMode_Adjust_2", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(3) = CSng(GetSetting(APP_NAME, section, "QuickMode_Adjust_3", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(4) = CSng(GetSetting(APP_NAME, section, "QuickMode_Adjust_4", "0.0"))
+        MakerSetData.AwAdjust_QuickMode_Adjust(5) = CSng(GetSetting(APP_NAME, section, "QuickMode_Adjust_5", "0.0"))
     End Sub
 
     Public Sub Reg_Load_MakerSetup_AwAdjust_StabilityMode()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        MakerSetData.AwAdjust_StabilityMode_LineType = CInt(GetSetting(APP_NAME, strTmp, "StabilityMode_LineType", "0"))
+        section = "MakerSetup"
+        MakerSetData.AwAdjust_StabilityMode_LineType = CInt(GetSetting(APP_NAME, section, "StabilityMode_LineType", "0"))
         ' Uses the same index range and defaults as the quick mode set but with separate keys, so
         ' the two sets are stored independently.
-        MakerSetData.AwAdjust_StabilityMode_Aw(0) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_0", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(1) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_1", "1.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(2) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_2", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(3) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_3", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(4) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_4", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Aw(5) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Aw_5", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(0) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_0", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(1) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_1", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(2) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_2", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(3) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_3", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(4) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_4", "0.0"))
-        MakerSetData.AwAdjust_StabilityMode_Adjust(5) = CSng(GetSetting(APP_NAME, strTmp, "StabilityMode_Adjust_5", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(0) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Aw_0", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(1) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Aw_1", "1.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(2) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Aw_2", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(3) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Aw_3", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(4) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Aw_4", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Aw(5) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Aw_5", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(0) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Adjust_0", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(1) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Adjust_1", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(2) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Adjust_2", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(3) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Adjust_3", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(4) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Adjust_4", "0.0"))
+        MakerSetData.AwAdjust_StabilityMode_Adjust(5) = CSng(GetSetting(APP_NAME, section, "StabilityMode_Adjust_5", "0.0"))
     End Sub
 
     Public Sub Reg_Save_MakerSetup()
@@ -407,63 +407,63 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Save_MakerSetup_CalCoefsAlarm()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        SaveSetting(APP_NAME, strTmp, "CalCoefsAlarm_Min", MakerSetData.CalCoefsAlarm_Min.ToString)
-        SaveSetting(APP_NAME, strTmp, "CalCoefsAlarm_Max", MakerSetData.CalCoefsAlarm_Max.ToString)
+        section = "MakerSetup"
+        SaveSetting(APP_NAME, section, "CalCoefsAlarm_Min", MakerSetData.CalCoefsAlarm_Min.ToString)
+        SaveSetting(APP_NAME, section, "CalCoefsAlarm_Max", MakerSetData.CalCoefsAlarm_Max.ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_CellTempMonitor()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        SaveSetting(APP_NAME, strTmp, "CellTempMonitorRange", MakerSetData.CellTempMonitorRange.ToString)
+        section = "MakerSetup"
+        SaveSetting(APP_NAME, section, "CellTempMonitorRange", MakerSetData.CellTempMonitorRange.ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_AwDispDigit()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        SaveSetting(APP_NAME, strTmp, "AwDispDigit", MakerSetData.AwDispDigit.ToString)
+        section = "MakerSetup"
+        SaveSetting(APP_NAME, section, "AwDispDigit", MakerSetData.AwDispDigit.ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_AwAdjust_QuickMode()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        SaveSetting(APP_NAME, strTmp, "QuickMode_LineType", MakerSetData.AwAdjust_QuickMode_LineType.ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_0", MakerSetData.AwAdjust_QuickMode_Aw(0).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_1", MakerSetData.AwAdjust_QuickMode_Aw(1).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_2", MakerSetData.AwAdjust_QuickMode_Aw(2).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_3", MakerSetData.AwAdjust_QuickMode_Aw(3).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_4", MakerSetData.AwAdjust_QuickMode_Aw(4).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Aw_5", MakerSetData.AwAdjust_QuickMode_Aw(5).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_0", MakerSetData.AwAdjust_QuickMode_Adjust(0).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_1", MakerSetData.AwAdjust_QuickMode_Adjust(1).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_2", MakerSetData.AwAdjust_QuickMode_Adjust(2).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_3", MakerSetData.AwAdjust_QuickMode_Adjust(3).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_4", MakerSetData.AwAdjust_QuickMode_Adjust(4).ToString)
-        SaveSetting(APP_NAME, strTmp, "QuickMode_Adjust_5", MakerSetData.AwAdjust_QuickMode_Adjust(5).ToString)
+        section = "MakerSetup"
+        SaveSetting(APP_NAME, section, "QuickMode_LineType", MakerSetData.AwAdjust_QuickMode_LineType.ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Aw_0", MakerSetData.AwAdjust_QuickMode_Aw(0).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Aw_1", MakerSetData.AwAdjust_QuickMode_Aw(1).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Aw_2", MakerSetData.AwAdjust_QuickMode_Aw(2).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Aw_3", MakerSetData.AwAdjust_QuickMode_Aw(3).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Aw_4", MakerSetData.AwAdjust_QuickMode_Aw(4).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Aw_5", MakerSetData.AwAdjust_QuickMode_Aw(5).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Adjust_0", MakerSetData.AwAdjust_QuickMode_Adjust(0).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Adjust_1", MakerSetData.AwAdjust_QuickMode_Adjust(1).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Adjust_2", MakerSetData.AwAdjust_QuickMode_Adjust(2).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Adjust_3", MakerSetData.AwAdjust_QuickMode_Adjust(3).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Adjust_4", MakerSetData.AwAdjust_QuickMode_Adjust(4).ToString)
+        SaveSetting(APP_NAME, section, "QuickMode_Adjust_5", MakerSetData.AwAdjust_QuickMode_Adjust(5).ToString)
     End Sub
 
     Public Sub Reg_Save_MakerSetup_AwAdjust_StabilityMode()
-        Dim strTmp As String
+        Dim section As String
 
-        strTmp = "MakerSetup"
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_LineType", MakerSetData.AwAdjust_StabilityMode_LineType.ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_0", MakerSetData.AwAdjust_StabilityMode_Aw(0).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_1", MakerSetData.AwAdjust_StabilityMode_Aw(1).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_2", MakerSetData.AwAdjust_StabilityMode_Aw(2).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_3", MakerSetData.AwAdjust_StabilityMode_Aw(3).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_4", MakerSetData.AwAdjust_StabilityMode_Aw(4).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Aw_5", MakerSetData.AwAdjust_StabilityMode_Aw(5).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_0", MakerSetData.AwAdjust_StabilityMode_Adjust(0).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_1", MakerSetData.AwAdjust_StabilityMode_Adjust(1).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_2", MakerSetData.AwAdjust_StabilityMode_Adjust(2).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_3", MakerSetData.AwAdjust_StabilityMode_Adjust(3).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_4", MakerSetData.AwAdjust_StabilityMode_Adjust(4).ToString)
-        SaveSetting(APP_NAME, strTmp, "StabilityMode_Adjust_5", MakerSetData.AwAdjust_StabilityMode_Adjust(5).ToString)
+        section = "MakerSetup"
+        SaveSetting(APP_NAME, section, "StabilityMode_LineType", MakerSetData.AwAdjust_StabilityMode_LineType.ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Aw_0", MakerSetData.AwAdjust_StabilityMode_Aw(0).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Aw_1", MakerSetData.AwAdjust_StabilityMode_Aw(1).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Aw_2", MakerSetData.AwAdjust_StabilityMode_Aw(2).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Aw_3", MakerSetData.AwAdjust_StabilityMode_Aw(3).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Aw_4", MakerSetData.AwAdjust_StabilityMode_Aw(4).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Aw_5", MakerSetData.AwAdjust_StabilityMode_Aw(5).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Adjust_0", MakerSetData.AwAdjust_StabilityMode_Adjust(0).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Adjust_1", MakerSetData.AwAdjust_StabilityMode_Adjust(1).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Adjust_2", MakerSetData.AwAdjust_StabilityMode_Adjust(2).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Adjust_3", MakerSetData.AwAdjust_StabilityMode_Adjust(3).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Adjust_4", MakerSetData.AwAdjust_StabilityMode_Adjust(4).ToString)
+        SaveSetting(APP_NAME, section, "StabilityMode_Adjust_5", MakerSetData.AwAdjust_StabilityMode_Adjust(5).ToString)
     End Sub
 
     Public Sub Reg_Init_Language()
@@ -472,20 +472,20 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_Language()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "Language"
+        keyName = "Language"
         ' The default is a culture name string, and this stores the text as is without checking
         ' it.
-        SetData.Language = GetSetting(APP_NAME, "SYSTEM", strTmp, "en-US")
+        SetData.Language = GetSetting(APP_NAME, "SYSTEM", keyName, "en-US")
 
     End Sub
 
     Public Sub Reg_Save_Language()
-        Dim strTmp As String
+        Dim keyName As String
 
-        strTmp = "Language"
-        SaveSetting(APP_NAME, "SYSTEM", strTmp, SetData.Language)
+        keyName = "Language"
+        SaveSetting(APP_NAME, "SYSTEM", keyName, SetData.Language)
 
     End Sub
 
