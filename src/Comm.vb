@@ -509,11 +509,11 @@ Friend Module Comm
 
     End Function
 
-    Public Function Comm_WTA(ByVal type As Single, ByVal coefs() As AwAdjustCoefs_t, ByRef rdt As String) As EnumCOMM_RESPONSE
+    Public Function Comm_WTA(ByVal type As Integer, ByVal coefs() As AwAdjustCoefs_t, ByRef rdt As String) As EnumCOMM_RESPONSE
         Dim RetVal As Integer
 
         ' Send WTA: (Write Trim Analyze)
-        RetVal = Send_WTA(CInt(type), coefs)
+        RetVal = Send_WTA(type, coefs)
         If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
             RetVal = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
@@ -839,11 +839,9 @@ Friend Module Comm
 
     End Function
 
-    Public Function Send_RID() As EnumCOMM_RESPONSE
-        Dim RetVal As Integer
+    Public Function Send_RID() As Integer
         Dim SendStr As String = "RID:"
-        RetVal = SendCommand(SendStr)
-        Return CType(RetVal, EnumCOMM_RESPONSE)
+        Return SendCommand(SendStr)
 
     End Function
 
@@ -1327,7 +1325,7 @@ Friend Module Comm
         ReceiveBuff = ""
 
         ' cmd is ByRef and is rewritten here, so the caller's variable ends up holding STX +
-        ' command + ETX. The BCC is computed over that framed string, STX and ETX included.
+        ' command + ETX. CalcBcc sums the characters between STX and ETX, leaving both out.
         cmd = CHR_STX & cmd & CHR_ETX
         bcc = CalcBcc(cmd)
 

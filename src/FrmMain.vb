@@ -916,9 +916,6 @@ Public Class FrmMain
         ' Grid rows are zero-based while LogFileInfo starts at 1, hence the +1.
         LogFileSelect = DgvLogFile.CurrentCell.RowIndex + 1
 
-        With DeviceInfo.LogFileInfo(LogFileSelect)
-        End With
-
         LogFileInfo = DeviceInfo.LogFileInfo(LogFileSelect)
         ' MeasureData gets exactly LogDataCount slots, 0 to LogDataCount-1, which SetLogData
         ' fills. A count of zero yields an empty array.
@@ -1039,7 +1036,6 @@ Public Class FrmMain
     Private Function Get_LogData_Start() As EnumCOMM_RESPONSE
         Dim ret As EnumCOMM_RESPONSE
         Dim Id As Integer
-        Dim ProgressPanel As Panel
 
         ' Every return path below clears this flag again.
         LogDataGetFlag = True
@@ -1058,8 +1054,6 @@ Public Class FrmMain
 
         End If
 
-        ProgressPanel = PnlProgress
-
         ' ログファイル情報配列の初期化
         LogDataGetCount = 0
 
@@ -1072,9 +1066,9 @@ Public Class FrmMain
 
         Disp_Progress()
 
-        ProgressPanel.Visible = True
+        PnlProgress.Visible = True
         TmrTick.Start()
-        ProgressPanel.BringToFront()
+        PnlProgress.BringToFront()
 
         ' ログデータ取得コマンド送信（RLG）
         ret = Comm_RLG(LogFileSelect, LogReceiveData)
@@ -1091,7 +1085,7 @@ Public Class FrmMain
 
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                         TmrTick.Stop()
-                        ProgressPanel.Visible = False
+                        PnlProgress.Visible = False
 
                         DispMessage_Error_GetLog()
 
@@ -1162,7 +1156,7 @@ Public Class FrmMain
         ret = SetLogData(LogReceiveData)
 
         TmrTick.Stop()
-        ProgressPanel.Visible = False
+        PnlProgress.Visible = False
 
         If ret = EnumCOMM_RESPONSE.COMM_RES_CANCEL Then
             DispMessage_Error_LogData()
@@ -1175,8 +1169,6 @@ Public Class FrmMain
             Return ret
 
         End If
-
-        ProgressPanel = Nothing
 
         Call Usb_DeviceClose()
 
@@ -1287,34 +1279,22 @@ Public Class FrmMain
     Private Function LblLogFileNo(ByVal Index As Short) As System.Windows.Forms.Label
         ' Looked up by name through reflection; returns Nothing when FrmMain declares no member
         ' with that name. The match is case-sensitive.
-        Dim Name As String = "LblLogFileNo_" & Index.ToString
-        Dim Temp As Label = CType(FindControlByFieldNames(Name), Label)
-
-        Return Temp
+        Return CType(FindControlByFieldNames("LblLogFileNo_" & Index.ToString), Label)
     End Function
 
     '指定された番号（Index）の測定日時へのコントロール参照
     Private Function LblMeasureDateTime(ByVal Index As Short) As System.Windows.Forms.Label
-        Dim Name As String = "LblMeasureDateTime_" & Index.ToString
-        Dim Temp As Label = CType(FindControlByFieldNames(Name), Label)
-
-        Return Temp
+        Return CType(FindControlByFieldNames("LblMeasureDateTime_" & Index.ToString), Label)
     End Function
 
     '指定された番号（Index）のシリアルNoへのコントロール参照
     Private Function LblSerialNo(ByVal Index As Short) As System.Windows.Forms.Label
-        Dim Name As String = "LblSerialNo_" & Index.ToString
-        Dim Temp As Label = CType(FindControlByFieldNames(Name), Label)
-
-        Return Temp
+        Return CType(FindControlByFieldNames("LblSerialNo_" & Index.ToString), Label)
     End Function
 
     '指定された番号（Index）の測定値へのコントロール参照
     Private Function LblMeasureValue(ByVal Index As Short) As System.Windows.Forms.Label
-        Dim Name As String = "LblMeasureValue_" & Index.ToString
-        Dim Temp As Label = CType(FindControlByFieldNames(Name), Label)
-
-        Return Temp
+        Return CType(FindControlByFieldNames("LblMeasureValue_" & Index.ToString), Label)
     End Function
 
     ''' <summary>
@@ -1591,8 +1571,6 @@ Public Class FrmMain
         ' BtnGetLogData is left alone here; it becomes enabled only when a log file row is
         ' clicked.
         BtnGetInfo.Enabled = True
-        BtnSetClock.Enabled = True
-        BtnGetInfo.Enabled = True
         ' Erase is offered only while the meter last read holds logs.
         BtnLogErase.Enabled = (DeviceInfo.LogFileCount > 0)
         BtnSetClock.Enabled = True
@@ -1612,7 +1590,6 @@ Public Class FrmMain
     ' 【言語選択】メニュー【日本語】クリック時処理
     Private Sub MnuLanguage_Japanese_Click(sender As Object, e As EventArgs) Handles MnuLanguage_Japanese.Click
         ' 日本語に変更
-        Dim language As String = "ja-JP"
 
         ' The Japanese item has CheckOnClick set, so a click toggles its check. Setting both
         ' checks here leaves Japanese checked even after repeated clicks.
@@ -1620,7 +1597,7 @@ Public Class FrmMain
         MnuLanguage_Japanese.Checked = True
 
         ' 設定変更
-        SetData.Language = language
+        SetData.Language = "ja-JP"
 
         ' 設定情報を書き込む処理
         Reg_Save_Language()
@@ -1635,13 +1612,12 @@ Public Class FrmMain
     ' 【言語選択】メニュー【英語】クリック時処理
     Private Sub MnuLanguage_English_Click(sender As Object, e As EventArgs) Handles MnuLanguage_English.Click
         ' 英語に変更
-        Dim language As String = "en-US"
 
         MnuLanguage_Japanese.Checked = False
         MnuLanguage_English.Checked = True
 
         ' 設定変更
-        SetData.Language = language
+        SetData.Language = "en-US"
 
         ' 設定情報を書き込む処理
         Reg_Save_Language()

@@ -237,7 +237,7 @@ Module modRegistry
 
         For i = 1 To 3
             keyName = "StdAw" & i.ToString
-            SaveSetting(APP_NAME, "SYSTEM", keyName, CStr(SetData.StdAw(i).ToString))
+            SaveSetting(APP_NAME, "SYSTEM", keyName, SetData.StdAw(i).ToString)
         Next i
 
     End Sub
