@@ -718,12 +718,10 @@ Public Class FrmCellManage
     ''' <param name="Index"></param>
     ''' <returns></returns>
     Private Function LblQuickStdAw(Index As Integer) As Label
-        Dim LblQuickName As String
-        LblQuickName = "LblQuickStdAw" + Index.ToString
 
         ' The label is found by its Name among the children of GrpFileInfo. It must stay in that
         ' group under that name, or Nothing is returned and setting its Text throws.
-        Return GrpFileInfo.Controls(LblQuickName)
+        Return GrpFileInfo.Controls("LblQuickStdAw" + Index.ToString)
     End Function
     ''' <summary>
     ''' 速応性AW補正後データ
@@ -731,24 +729,18 @@ Public Class FrmCellManage
     ''' <param name="Index"></param>
     ''' <returns></returns>
     Private Function LblQuickAdjAw(Index As Integer) As Label
-        Dim LblQuickName As String
-        LblQuickName = "LblQuickAdjAw" + Index.ToString
 
-        Return GrpFileInfo.Controls(LblQuickName)
+        Return GrpFileInfo.Controls("LblQuickAdjAw" + Index.ToString)
     End Function
 
     Private Function LblStabilityStdAw(Index As Integer) As Label
-        Dim LblQuickName As String
-        LblQuickName = "LblStabilityStdAw" + Index.ToString
 
-        Return GrpFileInfo.Controls(LblQuickName)
+        Return GrpFileInfo.Controls("LblStabilityStdAw" + Index.ToString)
     End Function
 
     Private Function LblStabilityAdjAw(Index As Integer) As Label
-        Dim LblQuickName As String
-        LblQuickName = "LblStabilityAdjAw" + Index.ToString
 
-        Return GrpFileInfo.Controls(LblQuickName)
+        Return GrpFileInfo.Controls("LblStabilityAdjAw" + Index.ToString)
     End Function
 
 End Class

@@ -780,7 +780,7 @@ Exit_WNA:
 
         Dim i As Integer
 
-        '油種の表示
+        '直線タイプの表示
         LblQuickLineType.Text = LINE_TYPE(CellQuickLineType)
 
         '係数の表示
