@@ -31,12 +31,11 @@ Friend Class ClsSetData
         For i As Integer = 1 To 3
             StdAw(i) = 0
         Next
-        'In PROGRAM, External air or external nitrogen 
-        'from USB is set to 0%, 25%, 90%.
+        ' Reference Aw of the three calibration points.
         StdAw(1) = 0 : StdAw(2) = 0.5 : StdAw(3) = 0.9
         SerialNo = 0
-        CalMode = 1     'In PROGRAM, that is "Male Zero -1".
-        MeasureMode = 1     'In PROGRAM, that is "Span High".
+        CalMode = 1     'Stability calibration mode
+        MeasureMode = 1     'Stability measuring mode
         JudgeTime = 1
         JudgeRange = 0.002
         LogInterval = 1

@@ -234,7 +234,7 @@ Friend Module Comm
     Public Function Comm_RMH(ByVal mode As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Dim RetVal As Integer
 
-        ' Send RMH: (Read Machine Hour)
+        ' Send RMH: Mode (read the cell's Aw)
         RetVal = Send_RMH(mode)
         If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
@@ -397,7 +397,7 @@ Friend Module Comm
     Public Function Comm_WCA(ByVal min As Single, ByVal max As Single, ByRef rdt As String) As EnumCOMM_RESPONSE
         Dim RetVal As Integer
 
-        ' Send WCA: Ext. Channel A
+        ' Send WCA: Min, Max (calibration coefficient alarm range)
         RetVal = Send_WCA(min, max)
         If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
@@ -420,7 +420,7 @@ Friend Module Comm
     Public Function Comm_WCT(ByVal range As Single, ByRef rdt As String) As EnumCOMM_RESPONSE
         Dim RetVal As Integer
 
-        ' Send WCT: Temperature Channel
+        ' Send WCT: Range (cell temperature monitor range)
         RetVal = Send_WCT(range)
         If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
@@ -535,7 +535,7 @@ Friend Module Comm
     Public Function Comm_RCS(ByRef rdt As String) As EnumCOMM_RESPONSE
         Dim RetVal As Integer
 
-        ' Send RCS: (Read Calibration Stability)
+        ' Send RCS: (read the cell's status)
         RetVal = Send_RCS()
         If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
@@ -558,7 +558,7 @@ Friend Module Comm
     Public Function Comm_RMM(ByVal mode As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Dim RetVal As Integer
 
-        ' Send RMM: Mode (Read Measure Mode)
+        ' Send RMM: Mode (read the cell's Aw, temperatures and humidity)
         RetVal = Send_RMM(mode)
         If RetVal = FT_RESULT_t.FT_OK Then
             ' Receive Data Get
