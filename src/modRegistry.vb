@@ -1,8 +1,6 @@
 Option Strict On
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
-
 
 Module modRegistry
     ''' <summary>
